@@ -1,0 +1,84 @@
+Imports DevExpress.DashboardWin
+Imports DevExpress.DashboardWin.Bars
+
+Partial Class frmDashboardDesigner
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents MasterFilterRibbonPageGroup8 As MasterFilterRibbonPageGroup
+    Friend WithEvents InteractivitySettingsRibbonPageGroup10 As InteractivitySettingsRibbonPageGroup
+    Friend WithEvents GeoPointMapClusterizationRibbonPageGroup2 As GeoPointMapClusterizationRibbonPageGroup
+    Friend WithEvents DashboardItemDesignRibbonPage12 As DashboardItemDesignRibbonPage
+    Friend WithEvents CommonItemDesignRibbonPageGroup12 As CommonItemDesignRibbonPageGroup
+    Friend WithEvents MapShapefileRibbonPageGroup3 As MapShapefileRibbonPageGroup
+    Friend WithEvents MapNavigationPageGroup3 As MapNavigationPageGroup
+    Friend WithEvents MapLegendPositionPageGroup2 As MapLegendPositionPageGroup
+    Friend WithEvents WeightedLegendPageGroup1 As WeightedLegendPageGroup
+    Friend WithEvents PieMapToolsRibbonPageCategory1 As PieMapToolsRibbonPageCategory
+    Friend WithEvents DataRibbonPage11 As DataRibbonPage
+    Friend WithEvents FilteringRibbonPageGroup11 As FilteringRibbonPageGroup
+    Friend WithEvents MasterFilterRibbonPageGroup9 As MasterFilterRibbonPageGroup
+    Friend WithEvents InteractivitySettingsRibbonPageGroup11 As InteractivitySettingsRibbonPageGroup
+    Friend WithEvents GeoPointMapClusterizationRibbonPageGroup3 As GeoPointMapClusterizationRibbonPageGroup
+    Friend WithEvents DashboardItemDesignRibbonPage13 As DashboardItemDesignRibbonPage
+    Friend WithEvents CommonItemDesignRibbonPageGroup13 As CommonItemDesignRibbonPageGroup
+    Friend WithEvents MapShapefileRibbonPageGroup4 As MapShapefileRibbonPageGroup
+    Friend WithEvents MapNavigationPageGroup4 As MapNavigationPageGroup
+    Friend WithEvents MapLegendPositionPageGroup3 As MapLegendPositionPageGroup
+    Friend WithEvents WeightedLegendPageGroup2 As WeightedLegendPageGroup
+    Friend WithEvents PieMapOptionsPageGroup1 As PieMapOptionsPageGroup
+    Friend WithEvents InsertFilterElementSubItem1 As InsertFilterElementSubItem
+    Friend WithEvents InsertComboBoxBarItem1 As InsertComboBoxBarItem
+    Friend WithEvents InsertListBoxBarItem1 As InsertListBoxBarItem
+    Friend WithEvents InsertTreeViewBarItem1 As InsertTreeViewBarItem
+    Friend WithEvents InsertGroupBarItem1 As InsertGroupBarItem
+    Friend WithEvents DeleteGroupBarItem1 As DeleteGroupBarItem
+    Friend WithEvents DashboardColorSchemeBarItem1 As DashboardColorSchemeBarItem
+    Friend WithEvents GroupMasterFilterBarItem1 As GroupMasterFilterBarItem
+    Friend WithEvents GroupIgnoreMasterFilterBarItem1 As GroupIgnoreMasterFilterBarItem
+    Friend WithEvents GridHorizontalLinesBarItem1 As GridHorizontalLinesBarItem
+    Friend WithEvents GridVerticalLinesBarItem1 As GridVerticalLinesBarItem
+    Friend WithEvents GridBandedRowsBarItem1 As GridBandedRowsBarItem
+    Friend WithEvents GridMergeCellsBarItem1 As GridMergeCellsBarItem
+    Friend WithEvents GridColumnHeadersBarItem1 As GridColumnHeadersBarItem
+    Friend WithEvents GridWordWrapBarItem1 As GridWordWrapBarItem
+    Friend WithEvents GridAutoFitToContentsColumnWidthModeBarItem1 As GridAutoFitToContentsColumnWidthModeBarItem
+    Friend WithEvents GridAutoFitToGridColumnWidthModeBarItem1 As GridAutoFitToGridColumnWidthModeBarItem
+    Friend WithEvents ManualGridColumnWidthModeBarItem1 As ManualGridColumnWidthModeBarItem
+    Friend WithEvents ComboBoxStandardTypeBarItem1 As ComboBoxStandardTypeBarItem
+    Friend WithEvents ComboBoxCheckedTypeBarItem1 As ComboBoxCheckedTypeBarItem
+    Friend WithEvents ListBoxCheckedTypeBarItem1 As ListBoxCheckedTypeBarItem
+    Friend WithEvents ListBoxRadioTypeBarItem1 As ListBoxRadioTypeBarItem
+    Friend WithEvents TreeViewAutoExpandBarItem1 As TreeViewAutoExpandBarItem
+    Friend WithEvents FilterElementShowAllValueBarItem1 As FilterElementShowAllValueBarItem
+    Friend WithEvents MapFullExtentBarItem1 As MapFullExtentBarItem
+    Friend WithEvents ChoroplethMapShapeLabelsAttributeBarItem1 As ChoroplethMapShapeLabelsAttributeBarItem
+    Friend WithEvents MapShapeTitleAttributeBarItem1 As MapShapeTitleAttributeBarItem
+    Friend WithEvents UseGlobalColorsBarItem1 As UseGlobalColorsBarItem
+    Friend WithEvents UseLocalColorsBarItem1 As UseLocalColorsBarItem
+    Friend WithEvents EditActualColorsBarItem1 As EditActualColorsBarItem
+    Friend WithEvents DashboardPopupMenu1 As DashboardPopupMenu
+    Friend WithEvents GridStyleRibbonPageGroup1 As GridStyleRibbonPageGroup
+    Friend WithEvents GridLayoutRibbonPageGroup1 As GridLayoutRibbonPageGroup
+    Friend WithEvents GridColumnWidthModeRibbonPageGroup1 As GridColumnWidthModeRibbonPageGroup
+    Friend WithEvents ColoringOptionsRibbonPageGroup1 As ColoringOptionsRibbonPageGroup
+    Friend WithEvents ColoringOptionsRibbonPageGroup2 As ColoringOptionsRibbonPageGroup
+    Friend WithEvents MapShapeLabelsAttributePageGroup1 As MapShapeLabelsAttributePageGroup
+    Friend WithEvents MapShapeLabelsAttributePageGroup2 As MapShapeLabelsAttributePageGroup
+    Friend WithEvents MapShapeLabelsAttributePageGroup3 As MapShapeLabelsAttributePageGroup
+    Friend WithEvents MapShapeLabelsAttributePageGroup4 As MapShapeLabelsAttributePageGroup
+    Friend WithEvents FilterElementToolsRibbonPageCategory1 As FilterElementToolsRibbonPageCategory
+    Friend WithEvents DataRibbonPage12 As DataRibbonPage
+    Friend WithEvents FilteringRibbonPageGroup12 As FilteringRibbonPageGroup
+    Friend WithEvents InteractivitySettingsRibbonPageGroup12 As InteractivitySettingsRibbonPageGroup
+    Friend WithEvents DashboardItemDesignRibbonPage15 As DashboardItemDesignRibbonPage
+    Friend WithEvents CommonItemDesignRibbonPageGroup15 As CommonItemDesignRibbonPageGroup
+    Friend WithEvents FilterElementTypeRibbonPageGroup1 As FilterElementTypeRibbonPageGroup
+    Friend WithEvents TreeViewLayoutRibbonPageGroup1 As TreeViewLayoutRibbonPageGroup
+    Friend WithEvents FilterElementItemOptionsRibbonPageGroup1 As FilterElementItemOptionsRibbonPageGroup
+    Friend WithEvents GroupToolsRibbonPageCategory1 As GroupToolsRibbonPageCategory
+    Friend WithEvents DataRibbonPage13 As DataRibbonPage
+    Friend WithEvents MasterFilterRibbonPageGroup10 As MasterFilterRibbonPageGroup
+    Friend WithEvents DashboardItemDesignRibbonPage14 As DashboardItemDesignRibbonPage
+    Friend WithEvents CommonItemDesignRibbonPageGroup14 As CommonItemDesignRibbonPageGroup
+    Friend WithEvents GroupOperationRibbonPageGroup1 As GroupOperationRibbonPageGroup
+End Class
