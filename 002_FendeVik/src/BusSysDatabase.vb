@@ -52,6 +52,11 @@ Public Class BusSysDatabase
         Exo
         SAPB1
         Odoo
+        ' Other names the forms use for the members above (same values).
+        SagePastelPartner = Partner
+        SagePastelEvolution = Evolution
+        SybizVision = Vision
+        SybizVisiPay = Visipay
     End Enum
 
     ''' <summary>
@@ -62,6 +67,10 @@ Public Class BusSysDatabase
         Firebird
         Pervasive
         Postgres
+        SQLServerExpress ' never derived
+        ' Other names the forms use for the members above (same values).
+        SQLServer = MSSQL
+        PervasiveSQL = Pervasive
     End Enum
 
     ' SQL Server properties
@@ -495,7 +504,7 @@ Public Class BusSysDatabase
             If _SQLDatabaseAuthType = DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.Windows Then
                 ConnectionString = "Server=" + _SQLDatabaseServer + ";Database=" + _SQLDatabaseName + ";Connect Timeout=10;Trusted_Connection=True;"
             Else
-                ConnectionString = "Password=" + _SQLDatabasePassword + ";User ID=" + _SQLDatabaseUsername + ";Initial Catalog=" + _SQLDatabaseName + ";Data Source=" + _SQLDatabaseServer + ";Connect Timeout=10; Asynchronous Processing=True"
+                ConnectionString = "Password=" + _SQLDatabasePassword + ";User ID=" + _SQLDatabaseUsername + ";Initial Catalog=" + _SQLDatabaseName + ";Data Source=" + _SQLDatabaseServer + ";Connect Timeout=10"
             End If
         ElseIf DatabaseType = DatabaseTypes.Firebird Then
             ' Uses the fixed reporting credentials and the RDB$ADMIN role. No port is given, so

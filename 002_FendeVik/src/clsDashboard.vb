@@ -360,7 +360,7 @@ Public Class Dashboard
         Get
             ' Category 0 means none, and gives an empty name without a lookup.
             If Me.Category > 0 Then
-                Return oCategories.Category(Me.Category).Name
+                Return oCategories.GetCategoryByID(Me.Category).Name
             Else
                 Return ""
             End If
