@@ -58,8 +58,10 @@ Module Program
       Dim n = Math.Min(PacketSize - 8, data.Length - pos)
       Dim last = pos + n >= data.Length
       Dim h As Byte() = {4, CByte(If(last, 1, 0)), CByte((n + 8) >> 8), CByte((n + 8) And &HFF), 0, 51, CByte(id And &HFF), 0}
-      st.Write(h, 0, 8)
-      st.Write(data, pos, n)
+      Dim pkt(n + 7) As Byte
+      Array.Copy(h, pkt, 8)
+      Array.Copy(data, pos, pkt, 8, n)
+      st.Write(pkt, 0, pkt.Length)
       pos += n : id += 1
       If last Then Exit Do
     Loop
@@ -70,6 +72,7 @@ Module Program
     Dim s As New Session()
     Try
       Using client
+        client.NoDelay = True
         Dim st = client.GetStream()
         Do
           Dim type = 0, status = 0

@@ -303,10 +303,10 @@ Partial Public Class Session
 
   Private Shared Function MapDecl(decl As String) As ColType
     If decl Is Nothing Then Return Nothing
-    Dim m = Regex.Match(decl, "^\s*([A-Za-z_]+)\s*(?:\(\s*([A-Za-z0-9]+)\s*(?:,\s*(\d+)\s*)?\))?")
+    Dim m = Regex.Match(decl, "^\s*([A-Za-z_]+)\s*(?:\(\s*(-?[A-Za-z0-9]+)\s*(?:,\s*(\d+)\s*)?\))?")
     If Not m.Success Then Return Nothing
     Dim n = m.Groups(2).Value.ToLowerInvariant()
-    Dim size = If(n = "max", -1, If(n = "", 0, CInt(Val(n))))
+    Dim size = If(n = "max" OrElse n = "-1", -1, If(n = "", 0, CInt(Val(n))))
     Select Case m.Groups(1).Value.ToLowerInvariant()
       Case "int", "integer", "smallint", "tinyint" : Return New ColType With {.Kind = "int"}
       Case "bigint" : Return New ColType With {.Kind = "bigint"}
@@ -329,7 +329,7 @@ Partial Public Class Session
 
   Private Shared Function Infer(rows As List(Of Object()), i As Integer) As ColType
     Dim kind As String = Nothing
-    Dim big = False, longText = False
+    Dim big = False, longText = False, dates = 0
     For Each r In rows
       Dim v = r(i)
       If TypeOf v Is Long Then
@@ -340,11 +340,14 @@ Partial Public Class Session
       ElseIf TypeOf v Is String Then
         kind = "nvarchar"
         If CStr(v).Length > 4000 Then longText = True
+        If Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d(\.\d+)?$") Then dates += 1
       ElseIf TypeOf v Is Byte() Then
         kind = "varbinary"
       End If
     Next
+    If kind = "nvarchar" AndAlso dates = rows.Count Then kind = "datetime"
     Select Case kind
+      Case "datetime" : Return New ColType With {.Kind = "datetime"}
       Case "float" : Return New ColType With {.Kind = "float"}
       Case "nvarchar" : Return New ColType With {.Kind = "nvarchar", .Size = If(longText, -1, 4000)}
       Case "varbinary" : Return New ColType With {.Kind = "varbinary", .Size = -1}
