@@ -1,6 +1,6 @@
 Imports System.IO
 
-Public Class AppInfo
+Partial Public Class AppInfo
 
     Public Shared Function GetBuildDate() As String
 

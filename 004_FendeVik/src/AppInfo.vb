@@ -3,7 +3,7 @@
 #End Region
 
 ''' <summary>Wrapper class to encapsulate application related common functions.</summary>
-Public Class AppInfo
+Partial Public Class AppInfo
 
     ''' <summary>Returns the version including major, minor, build and revision.</summary>
     Public Shared Function Version() As String
@@ -28,11 +28,6 @@ Public Class AppInfo
     ''' <summary>Returns the path and filename of the EXE.</summary>
     Public Shared Function ExeLocationIncludingFilename() As String
         Return System.Reflection.Assembly.GetEntryAssembly().Location
-    End Function
-
-    ''' <summary>Returns the path to the directory where the EXE is located.</summary>
-    Public Shared Function ExeLocationDirectoryOnly() As String
-        Return System.IO.Path.GetDirectoryName(AppInfo.ExeLocationIncludingFilename)
     End Function
 
     ''' <summary>Returns the major version.</summary>

@@ -139,7 +139,7 @@ Public Class frmShowLicense
     Private Sub frmShowLicense_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' When there is no licence file, Web Unlock opens automatically once the dialog is on
         ' screen.
-        If oLicense(oLicense.LicenseXML) = License.LicenseStatus.MissingLicenseFile Then
+        If oLicense.GetLicenseStatusEnum(oLicense.LicenseXML) = License.LicenseStatus.MissingLicenseFile Then
             SimpleButton1.PerformClick()
         End If
     End Sub
