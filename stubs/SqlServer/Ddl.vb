@@ -21,7 +21,7 @@ Partial Public Class Session
     i += 1
     If i < t.Count AndAlso t(i).Kw("(") Then
       Dim j = Match(t, i)
-      ty &= "(" & String.Join(",", t.GetRange(i + 1, j - i - 1).Select(Function(x) If(x.Kw("MAX"), "-1", x.Text))) & ")"
+      ty &= "(" & String.Concat(t.GetRange(i + 1, j - i - 1).Select(Function(x) If(x.Kw("MAX"), "-1", x.Text))) & ")"
       i = j + 1
     End If
     If ty.Equals("sysname", StringComparison.OrdinalIgnoreCase) Then ty = "nvarchar(128)"

@@ -55,6 +55,7 @@ Partial Public Class Session
       Store.Exec(Conns(d), If(commit, "COMMIT", "ROLLBACK"))
     Next
     Begun.Clear()
+    TextCols = Nothing
     InTran = False
     If Not silent Then Out.EnvChangeBin(If(commit, 9, 10), {}, BitConverter.GetBytes(TranId))
   End Sub
@@ -204,7 +205,10 @@ Partial Public Class Session
 
   ' ---------------------------------------------------------------- running SQLite statements
 
+  Private Shared ReadOnly Trace As Boolean = Environment.GetEnvironmentVariable("STANDIN_TRACE") = "1"
+
   Private Function Cmd(sql As String) As SqliteCommand
+    If Trace Then Console.WriteLine(Db & ": " & sql)
     Dim c = Conn().CreateCommand()
     c.CommandText = sql
     For Each kv In Params
@@ -278,7 +282,10 @@ Partial Public Class Session
       If bases(i)(0) <> "" Then ct = MapDecl(DeclType(bases(i)(0), bases(i)(1)))
       Dim nm = names(i)
       If nm = "last_insert_rowid()" Then ct = New ColType With {.Kind = "decimal", .Prec = 38, .Scale = 0}
-      If ct Is Nothing Then ct = Infer(rows, i)
+      If ct Is Nothing Then
+        ct = Infer(rows, i)
+        If ct.Kind = "int" AndAlso LooksBit(nm, rows, i) Then ct.Kind = "bit"
+      End If
       If bases(i)(1) = "" AndAlso (Regex.IsMatch(nm, "[()'+*/=<>|-]") OrElse Regex.IsMatch(nm, "^[0-9.]+$")) Then nm = ""
       ct.Name = nm
       cols.Add(ct)

@@ -144,24 +144,38 @@ Partial Public Class Session
     Return String.Join(" ", parts) & If(limit Is Nothing, "", " LIMIT " & limit)
   End Function
 
+  ' Names of the text and bit columns of the current database (reset to Nothing after a schema change).
   Private TextCols As HashSet(Of String)
+  Private BitCols As HashSet(Of String)
+
+  Private Sub LoadColumnKinds()
+    If TextCols IsNot Nothing Then Return
+    TextCols = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    BitCols = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+    Using c = Conn().CreateCommand()
+      c.CommandText = "SELECT p.name, p.type FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type='table'"
+      Using r = c.ExecuteReader()
+        While r.Read()
+          Dim ty = r.GetString(1).ToLowerInvariant()
+          If ty.Contains("char") OrElse ty.Contains("text") Then TextCols.Add(r.GetString(0))
+          If ty = "bit" Then BitCols.Add(r.GetString(0))
+        End While
+      End Using
+    End Using
+  End Sub
 
   Private Function IsTextCol(piece As String) As Boolean
     Dim nm = piece.Trim("["c, "]"c)
     If nm = "" OrElse Not (Char.IsLetter(nm(0)) OrElse nm(0) = "_"c) Then Return False
-    If TextCols Is Nothing Then
-      TextCols = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
-      Using c = Conn().CreateCommand()
-        c.CommandText = "SELECT p.name, p.type FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type='table'"
-        Using r = c.ExecuteReader()
-          While r.Read()
-            Dim ty = r.GetString(1).ToLowerInvariant()
-            If ty.Contains("char") OrElse ty.Contains("text") Then TextCols.Add(r.GetString(0))
-          End While
-        End Using
-      End Using
-    End If
+    LoadColumnKinds()
     Return TextCols.Contains(nm)
+  End Function
+
+  ''' <summary>ISNULL(bitcol, 0) AS bitcol stays bit, as on SQL Server: an int result named like a bit column and holding only 0 and 1.</summary>
+  Private Function LooksBit(name As String, rows As List(Of Object()), i As Integer) As Boolean
+    If name = "" Then Return False
+    LoadColumnKinds()
+    Return BitCols.Contains(name) AndAlso rows.All(Function(r) Not TypeOf r(i) Is Long OrElse CLng(r(i)) = 0 OrElse CLng(r(i)) = 1)
   End Function
 
   Private Shared Function SqliteType(t As List(Of Tok)) As String
