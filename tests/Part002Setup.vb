@@ -7,6 +7,7 @@ Namespace Part002
         Friend Const DbName As String = "Part002"
         Friend Shared Server As String
         Private Shared Proc As Process
+        Private Shared Folder As String
 
         <OneTimeSetUp>
         Public Sub StartServer()
@@ -17,8 +18,8 @@ Namespace Part002
             l.Start()
             Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
             l.Stop()
-            Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "part002-" & port)
-            Proc = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & port & " """ & folder & """") With {.UseShellExecute = False})
+            Folder = IO.Path.Combine(IO.Path.GetTempPath(), "part002-" & port)
+            Proc = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & port & " """ & Folder & """") With {.UseShellExecute = False})
             For i = 1 To 100
                 Try
                     Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
@@ -82,7 +83,8 @@ Namespace Part002
         <OneTimeTearDown>
         Public Sub StopServer()
             If FendeVik.Database.Instance.DatabaseConnection IsNot Nothing Then FendeVik.Database.Instance.DatabaseConnection.Close()
-            If Proc IsNot Nothing AndAlso Not Proc.HasExited Then Proc.Kill()
+            If Proc IsNot Nothing AndAlso Not Proc.HasExited Then Proc.Kill() : Proc.WaitForExit()
+            If Folder IsNot Nothing AndAlso IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         End Sub
     End Class
 
