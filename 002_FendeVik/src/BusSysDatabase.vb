@@ -52,11 +52,6 @@ Public Class BusSysDatabase
         Exo
         SAPB1
         Odoo
-        ' Other names the forms use for the members above (same values).
-        SagePastelPartner = Partner
-        SagePastelEvolution = Evolution
-        SybizVision = Vision
-        SybizVisiPay = Visipay
     End Enum
 
     ''' <summary>
@@ -68,9 +63,6 @@ Public Class BusSysDatabase
         Pervasive
         Postgres
         SQLServerExpress ' never derived
-        ' Other names the forms use for the members above (same values).
-        SQLServer = MSSQL
-        PervasiveSQL = Pervasive
     End Enum
 
     ' SQL Server properties

@@ -68,7 +68,7 @@ Public Class frmCustomConnections
             oForm.Dispose()
 
         Else
-            FendeVik.Snapshot.Common.PopupError("You havent selected a connection.", "Error")
+            Common.PopupError("You havent selected a connection.", "Error")
         End If
 
     End Sub
@@ -102,7 +102,7 @@ Public Class frmCustomConnections
             End If
 
         Else
-            FendeVik.Snapshot.Common.PopupError("You havent selected a connection.", "Error")
+            Common.PopupError("You havent selected a connection.", "Error")
         End If
 
     End Sub

@@ -109,7 +109,7 @@ Partial Public Class frmDashboardDesigner
     ''' a failed open throws out of this handler and nothing is added.
     ''' </summary>
     Private Sub DashboardDesigner1_DashboardCreating(sender As Object, e As DashboardCreatingEventArgs) Handles DashboardDesigner1.DashboardCreating
-        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.SQLServer Then
+        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.MSSQL Then
             Dim ConnectionParams As New MsSqlConnectionParameters()
             ' Any auth type other than SqlServer falls through to Windows authentication, and no
             ' user name or password is set.
@@ -141,7 +141,7 @@ Partial Public Class frmDashboardDesigner
             DashboardDataSource.Connection.Open()
             DashboardDataSource.ConnectionOptions.CommandTimeout = DashboardCommandTimeout
             e.Dashboard.DataSources.Add(DashboardDataSource)
-        ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.PervasiveSQL Then
+        ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Pervasive Then
             Dim ConnectionParams As New PervasiveSqlConnectionParameters
             ConnectionParams.UserName = oBusSysDatabase.PSQLDatabaseUsername
             ConnectionParams.Password = oBusSysDatabase.PSQLDatabasePassword
@@ -222,11 +222,11 @@ Partial Public Class frmDashboardDesigner
         FileSaveAsBarItem1.Visibility = BarItemVisibility.Always
         DataSourceRibbonPage1.Visible = True
         DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardSqlDataProvider.CustomSQL
-        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.SQLServer Then
+        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.MSSQL Then
             DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.MsSql
         ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Firebird Then
             DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.Firebird
-        ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.PervasiveSQL Then
+        ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Pervasive Then
             DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.PervasiveSql
         End If
 

@@ -275,7 +275,6 @@ Partial Public Class frmDashboardDesigner
     Private _SQLDatabaseAuthType As MsSqlAuthorizationType
     Private _SQLDatabaseUsername As String
     Private _SQLDatabasePassword As String
-    Private Const DashboardCommandTimeout As Integer = 600
 
 #End Region
 

@@ -32,7 +32,7 @@ Public Class frmSettings
     ''' </summary>
     Private Sub ToggleDatabases(isystype As Short)
         Select Case isystype
-            Case BusSysDatabase.BusinessSystems.SagePastelPartner
+            Case BusSysDatabase.BusinessSystems.Partner
                 gcPervasiveServer.Enabled = True
                 gcFirebirdServer.Enabled = False
                 gcSQLServer.Enabled = False
@@ -42,12 +42,12 @@ Public Class frmSettings
                 gcSQLServer.Enabled = False
                 gcPervasiveServer.Enabled = False
                 gcPostgresServer.Enabled = False
-            Case BusSysDatabase.BusinessSystems.SagePastelEvolution, BusSysDatabase.BusinessSystems.SybizVision
+            Case BusSysDatabase.BusinessSystems.Evolution, BusSysDatabase.BusinessSystems.Vision
                 gcSQLServer.Enabled = True
                 gcFirebirdServer.Enabled = False
                 gcPervasiveServer.Enabled = False
                 gcPostgresServer.Enabled = False
-            Case BusSysDatabase.BusinessSystems.SybizVisiPay
+            Case BusSysDatabase.BusinessSystems.Visipay
                 gcSQLServer.Enabled = True
                 gcFirebirdServer.Enabled = False
                 gcPervasiveServer.Enabled = False

@@ -98,22 +98,22 @@ Public Class frmShowLicence
         LicenceDetail = oLicence.ExamineLicence(LicenceXML, oDatabase.ServerName)
 
         Select Case LicenceDetail.Status
-            Case Licence.LicenceStatus.LicenceValid
+            Case Licence.LicenceStatus.ValidLicence
                 picLicenceStatus.Image = picGood.Image
                 LicenceStatusText.Text = "Your licence is valid."
-            Case Licence.LicenceStatus.LicenceCannotBeFound
+            Case Licence.LicenceStatus.MissingLicenceFile
                 LicenceStatusText.Text = "The licence could not be found."
-            Case Licence.LicenceStatus.LicenceCorrupt
+            Case Licence.LicenceStatus.CorruptLicenceFile
                 LicenceStatusText.Text = "The licence has become corrupt or contained invalid data."
-            Case Licence.LicenceStatus.LicenceIsFake
+            Case Licence.LicenceStatus.InvalidSignature
                 LicenceStatusText.Text = "The licence has been modified and is no longer valid."
-            Case Licence.LicenceStatus.LicenceNotValidYet
+            Case Licence.LicenceStatus.NotYetLicenced
                 ' A licence that is not valid yet quotes its start date. An expired one quotes its
                 ' expiry date.
                 LicenceStatusText.Text = "The licence is valid, however it cannot be used until " & Format(LicenceDetail.LicenceDate, "Long Date") & "."
             Case Licence.LicenceStatus.LicenceExpired
                 LicenceStatusText.Text = "The the Licence is valid, however it expired on " & Format(LicenceDetail.ExpiryDate, "Long Date") & "."
-            Case Licence.LicenceStatus.LicenceNotValidForServer
+            Case Licence.LicenceStatus.ServerNameMismatch
                 LicenceStatusText.Text = "The licence is not valid for this server. You must obtain a new/updated licence."
         End Select
 

@@ -117,7 +117,7 @@ Namespace ReportingAppWebSVC
             ' the shadowing Url setter. At that point MyBase.Url is still unset, so
             ' IsLocalFileSystemWebService returns False for it and the credential check in the
             ' setter does nothing.
-            Me.Url = My.MySettings.Default.Reporting_Application_ReportingAppWebSVC_ReportingAppWebService
+            Me.Url = My.Settings.Reporting_Application_ReportingAppWebSVC_ReportingAppWebService
             ' A local development endpoint gets the current Windows credentials automatically. Any
             ' other endpoint keeps the base class default.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
