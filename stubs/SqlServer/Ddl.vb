@@ -237,6 +237,7 @@ Partial Public Class Session
         While r.Read() : indexes.Add(r.GetString(0)) : End While
       End Using
     End Using
+    NonQuery("DROP TABLE IF EXISTS [__rebuild]")
     NonQuery("PRAGMA legacy_alter_table=ON")
     Try
       NonQuery("CREATE TABLE [__rebuild] (" & String.Join(", ", items) & ")")

@@ -291,6 +291,9 @@ Partial Public Class Session
       Case "PRINT", "RETURN" : DoneDdl()
       Case "EXEC", "EXECUTE" : ExecProc(s, 1)
       Case Else
+        Dim bad = s.Skip(1).FirstOrDefault(Function(x) (x.Kind = TK.Op AndAlso Not ",=-.".Contains(x.Text)) OrElse
+                                             (x.Kind = TK.Word AndAlso Not (x.Kw("NULL") OrElse x.Kw("DEFAULT") OrElse x.Kw("OUTPUT"))))
+        If bad IsNot Nothing Then Throw New SqlFail(102, "Incorrect syntax near '" & bad.Text & "'.")
         If s(0).Pos = 0 OrElse k = "SP_RENAME" Then ExecProc(s, 0) Else Throw New SqlFail(102, "Incorrect syntax near '" & s(0).Text & "'.")
     End Select
   End Sub
