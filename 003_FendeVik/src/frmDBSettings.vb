@@ -153,6 +153,23 @@ Public Class frmDBSettings
     End Sub
 
 
+    ''' <summary>The settings that Database.LoadSettings reads.</summary>
+    Private Sub LoadSettings()
+        cbeSQLServerAddress.Text = GetSetting("SQLServer")
+        cbeSQLDatabaseName.Text = GetSetting("SQLDatabase")
+        rgSQLAuth.EditValue = (GetSetting("SQLIntegratedSecurity") = "True")
+        txtSQLUsername.Text = GetSetting("SQLUsername")
+        txtSQLPassword.Text = Decrypt_Settings(GetSetting("SQLPassword"))
+    End Sub
+
+    Private Sub SaveSettings()
+        SetSetting("SQLServer", cbeSQLServerAddress.Text)
+        SetSetting("SQLDatabase", cbeSQLDatabaseName.Text)
+        SetSetting("SQLIntegratedSecurity", CBool(rgSQLAuth.EditValue).ToString)
+        SetSetting("SQLUsername", txtSQLUsername.Text)
+        SetSetting("SQLPassword", Encrypt_Settings(txtSQLPassword.Text))
+    End Sub
+
     Private Sub gcSQLServer_Paint(sender As Object, e As PaintEventArgs) Handles gcSQLServer.Paint
 
     End Sub

@@ -13,6 +13,38 @@ Public Class frmLogin
         AddHandler cmdLogin.Click, AddressOf cmdLogin_Click
     End Sub
 
+    ''' <summary>
+    ''' Shows the version and the saved user name, and the password when it was saved; logs in at once
+    ''' for /AUTOLOGIN with a saved password. The update check runs in the background.
+    ''' </summary>
+    Private Sub frmLogin_Load(sender As Object, e As EventArgs)
+        bsiVersion.Caption = "v" & AppInfo.Version()
+        txtUsername.Text = GetUserSetting("Username")
+        checkeditSavePassword.Checked = (GetUserSetting("SavePassword") = "True")
+        If checkeditSavePassword.Checked Then
+            txtPassword.Text = Decrypt_Login(GetUserSetting("Password"))
+            If CommandLineParameters.AutoLogin Then Me.BeginInvoke(Sub() cmdLogin.PerformClick())
+        End If
+        Dim CheckUpdate As New Thread(AddressOf WebUpdater)
+        CheckUpdate.IsBackground = True
+        CheckUpdate.Start()
+    End Sub
+
+    Private Sub cmdLogin_Click(sender As Object, e As EventArgs)
+        Dim Problem As String = ""
+        If Not oReportingApp.Login(txtUsername.Text, txtPassword.Text, Problem) Then
+            Common.PopupError(Problem, "Login failed")
+            Exit Sub
+        End If
+        oReportingApp.GetRolePermissions()
+        oReportingApp.GetExtraPermissions()
+        oReportingApp.LoginLog()
+        SetUserSetting("Username", txtUsername.Text)
+        SetUserSetting("SavePassword", checkeditSavePassword.Checked.ToString)
+        SetUserSetting("Password", If(checkeditSavePassword.Checked, Encrypt_Login(txtPassword.Text), ""))
+        DialogResult = DialogResult.OK
+    End Sub
+
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.Close()
         Me.Dispose()

@@ -342,6 +342,11 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>The search timer's tick: half a second after the last key, the search list opens.</summary>
+    Private Sub OnTimedEvent(source As Object, e As System.Timers.ElapsedEventArgs)
+        ShowPopup()
+    End Sub
+
     Private Sub ShowPopup()
 
         ' This can be reached from the System.Timers.Timer, which raises its event on a worker

@@ -175,6 +175,28 @@ Public Class frmSettings
 
     End Sub
 
+    ''' <summary>The reverse of SaveToObject.</summary>
+    Private Sub LoadSettings()
+        txtFBDatabasePath.Text = oBusSysDatabase.FBDatabase
+        txtFBServerAddress.Text = oBusSysDatabase.FBServer
+        txtFBUsername.Text = oBusSysDatabase.FBUsername
+        txtFBPassword.Text = oBusSysDatabase.FBPassword
+        cbeSQLServerAddress.Text = oBusSysDatabase.SQLDatabaseServer
+        cbeSQLDatabaseName.Text = oBusSysDatabase.SQLDatabaseName
+        txtSQLUsername.Text = oBusSysDatabase.SQLDatabaseUsername
+        txtSQLPassword.Text = oBusSysDatabase.SQLDatabasePassword
+        LookUpEditBusinessSystem.EditValue = CShort(oBusSysDatabase.BusinessSystemType)
+        rgSQLAuth.EditValue = CShort(oBusSysDatabase.SQLDatabaseAuthType)
+        txtPSQLServerAddress.Text = oBusSysDatabase.PSQLDatabaseServer
+        txtPSQLDatabaseName.Text = oBusSysDatabase.PSQLDatabaseName
+        txtPSQLUsername.Text = oBusSysDatabase.PSQLDatabaseUsername
+        txtPSQLPassword.Text = oBusSysDatabase.PSQLDatabasePassword
+        txtPostgresServerAddress.Text = oBusSysDatabase.PostgresDatabaseServer
+        txtPostgresDatabaseName.Text = oBusSysDatabase.PostgresDatabaseName
+        txtPostgresUsername.Text = oBusSysDatabase.PostgresDatabaseUsername
+        txtPostgresPassword.Text = oBusSysDatabase.PostgresDatabasePassword
+    End Sub
+
     Private Sub SaveToObject()
         oBusSysDatabase.FBDatabase = txtFBDatabasePath.Text
         oBusSysDatabase.FBServer = txtFBServerAddress.Text

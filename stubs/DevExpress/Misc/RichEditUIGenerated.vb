@@ -149,7 +149,14 @@ Namespace DevExpress.XtraRichEdit.UI
 
     ' Subclasses of RibbonGalleryBarItem.
     Public Class GalleryChangeStyleItem : Inherits DevExpress.XtraBars.RibbonGalleryBarItem : End Class
-    Public Class GalleryChangeTableStyleItem : Inherits DevExpress.XtraBars.RibbonGalleryBarItem : End Class
+    Public Class GalleryChangeTableStyleItem
+        Inherits DevExpress.XtraBars.RibbonGalleryBarItem
+        Public Property CurrentItem As DevExpress.XtraBars.Ribbon.GalleryItem
+        Public Property DeleteItemLink As DevExpress.XtraBars.BarItemLink
+        Public Property ModifyItemLink As DevExpress.XtraBars.BarItemLink
+        Public Property NewItemLink As DevExpress.XtraBars.BarItemLink
+        Public Property PopupGallery As Object
+    End Class
 
     ' Subclasses of RibbonPage.
     Public Class FileRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class

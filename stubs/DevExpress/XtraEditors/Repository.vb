@@ -165,7 +165,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
 
         Public Property SingleClick As Boolean
-        Public Property StartKey As Keys
+        Public Property StartKey As DevExpress.Utils.KeyShortcut
     End Class
 
     Public Class RepositoryItemComboBox
