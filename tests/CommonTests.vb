@@ -16,18 +16,18 @@ Public Class CommonTests
 
     <Test>
     Public Sub SettingsFileLookupAndQuotes()
-        Dim folder = Settings.GetSettingsPath()
-        Dim file = IO.Path.Combine(folder, Settings.GetSettingsFilename())
+        Dim folder = GetSettingsPath()
+        Dim file = IO.Path.Combine(folder, GetSettingsFilename())
         If IO.File.Exists(file) Then IO.File.Delete(file)
-        Assert.AreEqual("", Settings.GetSetting("SQLServer"), "missing file gives empty value")
-        Settings.SetSetting("SQLServer", "127.0.0.1")
-        Settings.SetSetting("O'Brien", "quoted")
-        Settings.SetSetting("SQLServer", "changed")
-        Assert.AreEqual("changed", Settings.GetSetting("SQLServer"))
-        Assert.AreEqual("quoted", Settings.GetSetting("O'Brien"))
-        Assert.AreEqual("", Settings.GetSetting("NoSuchKey"))
-        Settings.SetUserSetting("Username", "anna")
-        Assert.AreEqual("anna", Settings.GetUserSetting("Username"))
+        Assert.AreEqual("", GetSetting("SQLServer"), "missing file gives empty value")
+        SetSetting("SQLServer", "127.0.0.1")
+        SetSetting("O'Brien", "quoted")
+        SetSetting("SQLServer", "changed")
+        Assert.AreEqual("changed", GetSetting("SQLServer"))
+        Assert.AreEqual("quoted", GetSetting("O'Brien"))
+        Assert.AreEqual("", GetSetting("NoSuchKey"))
+        SetUserSetting("Username", "anna")
+        Assert.AreEqual("anna", GetUserSetting("Username"))
     End Sub
 
     <Test>

@@ -7,7 +7,7 @@ Namespace Part002
 
         <Test>
         Public Sub ConnectUpgradesADatabaseMadeAtAnOlderStep()
-            Using con As New SqlClient.SqlConnection(db.BuildConnectionString(Part002Server.Server, "", False, "sa", "x"))
+            Using con As New SqlClient.SqlConnection(db.BuildConnectionString(TestServer.Server, "", False, "sa", "x"))
                 con.Open()
                 Using cmd As New SqlClient.SqlCommand("CREATE DATABASE [Part002Old]", con)
                     cmd.ExecuteNonQuery()
@@ -18,12 +18,12 @@ Namespace Part002
                 Next
             End Using
             Try
-                Part002Server.Connect("Part002Old")
+                TestServer.Connect("Part002Old")
                 Assert.AreEqual(DatabaseUpgrade.appDBVer, DatabaseUpgrade.GetDBVersion(db.DatabaseConnection))
                 Assert.AreEqual(0, CInt(db.SQLExecuteScalar("SELECT COUNT(*) FROM DefaultDashboard")), "step 98")
                 Assert.AreEqual("Odoo", db.SQLExecuteScalar("SELECT ProductName FROM Product WHERE ProductID=9").ToString.Trim, "step 101")
             Finally
-                Part002Server.Connect(Part002Server.DbName)
+                TestServer.Connect(TestServer.DbName)
             End Try
         End Sub
 
@@ -60,7 +60,7 @@ Namespace Part002
 
         <Test>
         Public Sub LoginAcceptsThePasswordStoredWithTheLoginEncryption()
-            Dim id = Part002Server.AddUser("ann", "Secret1")
+            Dim id = TestServer.AddUser("ann", "Secret1")
             Dim problem As String = ""
             Assert.IsTrue(ReportingApp.Instance.Login("ANN", "Secret1", problem), problem)
             Assert.AreEqual(id, ReportingApp.Instance.UserID)
@@ -69,7 +69,7 @@ Namespace Part002
 
         <Test>
         Public Sub LoginRefusesAWrongPassword()
-            Part002Server.AddUser("carl", "Right1")
+            TestServer.AddUser("carl", "Right1")
             Dim problem As String = ""
             Assert.IsFalse(ReportingApp.Instance.Login("carl", "Wrong1", problem))
             Assert.AreEqual("Username or password was invalid.", problem)
@@ -79,7 +79,7 @@ Namespace Part002
         Public Sub PermissionsJoinTheRoleFlagsWithTheUserFlags()
             Dim db = FendeVik.Database.Instance
             Dim roleId = CInt(db.SQLExecuteScalar("INSERT INTO Roles (rolename, isadmin, isDashEditor) VALUES ('Editors', 0, 1) SELECT SCOPE_IDENTITY()"))
-            Part002Server.AddUser("dora", "pw", roleId, creator:=True)
+            TestServer.AddUser("dora", "pw", roleId, creator:=True)
             Dim app = ReportingApp.Instance
             Assert.IsTrue(app.Login("dora", "pw"))
             app.GetRolePermissions()
@@ -125,14 +125,14 @@ Namespace Part002
 
         <Test>
         Public Sub FavouritesAreKeptPerUser()
-            Dim d = Part002Server.NewDashboard("Stock")
-            Part002Server.LogIn("fay")
+            Dim d = TestServer.NewDashboard("Stock")
+            TestServer.LogIn("fay")
             DashboardFavorites.Instance.AddAsMyFavorite(d.ID)
             DashboardFavorites.Instance.RefreshFavorites()
             Assert.IsTrue(DashboardFavorites.Instance.GetMyFavoriteStatusByDashboardID(d.ID))
-            Part002Server.LogIn("gus")
+            TestServer.LogIn("gus")
             Assert.IsFalse(DashboardFavorites.Instance.GetMyFavoriteStatusByDashboardID(d.ID))
-            Part002Server.LogIn("fay2")
+            TestServer.LogIn("fay2")
             DashboardFavorites.Instance.AddAsMyFavorite(d.ID)
             DashboardFavorites.Instance.RemoveAsMyFavorite(d.ID)
             DashboardFavorites.Instance.RefreshFavorites()
@@ -141,9 +141,9 @@ Namespace Part002
 
         <Test>
         Public Sub AUserHasOneHomeDashboard()
-            Dim first = Part002Server.NewDashboard("Home one")
-            Dim second = Part002Server.NewDashboard("Home two")
-            Dim userId = Part002Server.LogIn("hal")
+            Dim first = TestServer.NewDashboard("Home one")
+            Dim second = TestServer.NewDashboard("Home two")
+            Dim userId = TestServer.LogIn("hal")
             DefaultDashboards.Instance.AddAsMyDefault(first.ID)
             DefaultDashboards.Instance.AddAsMyDefault(second.ID)
             DefaultDashboards.Instance.RefreshDefaults()
@@ -157,8 +157,8 @@ Namespace Part002
 
         <Test>
         Public Sub ViewKeepsOneQueryPerProductVersion()
-            Dim v7 = Part002Server.NewProductVersion("7.00")
-            Dim v8 = Part002Server.NewProductVersion("8.00")
+            Dim v7 = TestServer.NewProductVersion("7.00")
+            Dim v8 = TestServer.NewProductVersion("8.00")
             Dim v As New View With {.Name = "pssSNAPDebtors", .Product = 0}
             v.AddViewData(New ViewData With {.SQL = "SELECT 8", .ProductVersionID = v8})
             v.AddViewData(New ViewData With {.SQL = "SELECT 7", .ProductVersionID = v7})
@@ -178,7 +178,7 @@ Namespace Part002
 
         <Test>
         Public Sub StoredProcKeepsOneQueryPerProductVersion()
-            Dim v9 = Part002Server.NewProductVersion("9.00")
+            Dim v9 = TestServer.NewProductVersion("9.00")
             Dim sp As New StoredProc With {.Name = "pssSNAPAgeing", .Product = 0}
             sp.AddStoredProcData(New StoredProcData With {.SQL = "AS SELECT 9", .ProductVersionID = v9})
             sp.SaveToDB()
@@ -196,7 +196,7 @@ Namespace Part002
 
         <Test>
         Public Sub CustomConnectionIsStoredPerDashboardAndName()
-            Dim d = Part002Server.NewDashboard("Margins")
+            Dim d = TestServer.NewDashboard("Margins")
             Dim c As New CustomConnection With {.ConnectionName = "Ledger", .ConnectionString = "Data Source=a", .DashboardID = d.ID}
             c.SaveToDB()
             Dim id = CustomConnections.Instance.GetCustomConnectionID(d.ID, "Ledger")
@@ -211,7 +211,7 @@ Namespace Part002
 
         <Test>
         Public Sub CustomParameterBelongsToItsUser()
-            Dim userId = Part002Server.LogIn("ida")
+            Dim userId = TestServer.LogIn("ida")
             Dim p As New CustomParameter With {.ParameterName = "Region", .ParameterValue = "North", .UserID = userId}
             p.SaveToDB()
             Dim id = CustomParameters.Instance.GetCustomParameterID(userId, "Region")

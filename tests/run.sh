@@ -5,7 +5,7 @@ export MONO_IOMAP=all
 WORK=$(mktemp -d)
 export XDG_DATA_HOME=$WORK/data XDG_CONFIG_HOME=$WORK/config
 RUNNER=$(ls -d ~/.nuget/packages/nunit.consolerunner/*/tools/nunit3-console.exe | tail -1)
-xvfb-run -a mono "$RUNNER" tests/bin/Debug/net48/FendeVik.Tests.dll --work="$WORK" --noheader > "$WORK/out.txt" 2>&1
+xvfb-run -a mono --debug "$RUNNER" tests/bin/Debug/net48/FendeVik.Tests.dll --work="$WORK" --noheader > "$WORK/out.txt" 2>&1
 status=$?
 cat "$WORK/out.txt"
 line=$(grep -m1 "Test Count:" "$WORK/out.txt")

@@ -18,7 +18,7 @@ Public Class frmLogin
     ''' for /AUTOLOGIN with a saved password. The update check runs in the background.
     ''' </summary>
     Private Sub frmLogin_Load(sender As Object, e As EventArgs)
-        bsiVersion.Caption = "v" & AppInfo.Version()
+        bsiVersion.Caption = "v" & Application.ProductVersion
         txtUsername.Text = GetUserSetting("Username")
         checkeditSavePassword.Checked = (GetUserSetting("SavePassword") = "True")
         If checkeditSavePassword.Checked Then

@@ -144,6 +144,13 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A SplitContainer; Horizontal = False stacks the panels.</summary>
     Public Class SplitContainerControl
         Inherits SplitContainer
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Property Horizontal As Boolean
             Get

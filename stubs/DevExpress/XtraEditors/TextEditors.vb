@@ -133,6 +133,13 @@ Namespace DevExpress.XtraEditors
     ''' <summary>Holds the controls that a PopupContainerEdit shows below itself. Hidden until shown as a popup.</summary>
     Public Class PopupContainerControl
         Inherits Panel
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Friend ShowingPopup As Boolean
 

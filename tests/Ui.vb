@@ -1,0 +1,85 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the program's forms as a user would. Dialogs and message boxes that the program opens
+''' modally are answered by the test's own actions, run on the UI thread once the form shows.
+''' </summary>
+Public Module Ui
+
+    Private ReadOnly Expected As New List(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly Handled As New HashSet(Of Form)
+    Private WithEvents Poll As Timer
+    Private Failure As Exception
+    ''' <summary>The texts of the message boxes answered so far.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>Runs the action on the next form of type T that is shown.</summary>
+    Public Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Expect(Function(f) TypeOf f Is T, Sub(f) action(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>Answers the next message box with the given button and keeps its text in Messages.</summary>
+    Public Sub AnswerMessage(Optional result As DialogResult = DialogResult.OK)
+        Expect(Function(f) f.GetType().Name = "MessageBoxForm",
+               Sub(f)
+                   Dim text = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).
+                       Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(f))).Where(Function(s) s <> "" AndAlso s <> f.Text).FirstOrDefault()
+                   Messages.Add(f.Text & ": " & text)
+                   f.DialogResult = result
+               End Sub)
+    End Sub
+
+    Private Sub Expect(match As Func(Of Form, Boolean), action As Action(Of Form))
+        Expected.Add(Tuple.Create(match, action))
+        If Poll Is Nothing Then
+            Poll = New Timer With {.Interval = 50}
+        End If
+        Poll.Start()
+    End Sub
+
+    Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Handled.Contains(f) OrElse Expected.Count = 0 Then Continue For
+            Dim hit = Expected.FirstOrDefault(Function(x) x.Item1.Invoke(f))
+            If hit Is Nothing Then Continue For
+            Expected.Remove(hit)
+            Handled.Add(f)
+            Try
+                hit.Item2.Invoke(f)
+            Catch ex As Exception
+                If Failure Is Nothing Then Failure = ex
+                If f.Modal Then f.DialogResult = DialogResult.Abort Else f.Close()
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a user action (a click that may open dialogs), then checks that every expected form
+    ''' was shown and answered without error.
+    ''' </summary>
+    Public Sub Run(action As Action)
+        Failure = Nothing
+        Messages.Clear()
+        action()
+        Dim until = Now.AddSeconds(10)
+        While Expected.Count > 0 AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Dim missing = Expected.Count
+        Expected.Clear()
+        If Failure IsNot Nothing Then Throw New Exception("A dialog action failed: " & Failure.Message, Failure)
+        Assert.AreEqual(0, missing, "forms expected but never shown; messages: " & String.Join(" | ", Messages))
+    End Sub
+
+    ''' <summary>Calls a private member of a form, as its own handlers do.</summary>
+    Public Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
+    End Function
+
+    ''' <summary>Reads a private field of a form.</summary>
+    Public Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
+    End Function
+
+End Module
