@@ -69,7 +69,7 @@ Public Module XmlTables
     Public Sub Save(table As DataTable, fileName As String)
         Dim file = Path.Combine(DataFolder(), fileName)
         Dim temp = file & ".tmp"
-        Dim settings As New XmlWriterSettings With {.Indent = True}
+        Dim settings As New XmlWriterSettings With {.Indent = True, .Encoding = New Text.UTF8Encoding(False)}
         Using writer = XmlWriter.Create(temp, settings)
             writer.WriteStartElement(Path.GetFileNameWithoutExtension(fileName))
             For Each row As DataRow In table.Rows
