@@ -8,7 +8,7 @@ Public Module DatabaseUpgrade
   ''' matching Case in UpdateDB and this constant raised to its number. A Case numbered above this
   ''' value never runs.
   ''' </summary>
-  Public Const appDBVer As Integer = 101
+  Public Const appDBVer As Integer = 102
   ''' <summary>
   ''' Shared upgrade transaction. ExecuteSQL, ChangeDB and UpdateDBVer attach every command to it,
   ''' because SqlClient refuses to run a command on a connection with a pending local transaction
@@ -1125,6 +1125,16 @@ Public Module DatabaseUpgrade
         ExecuteSQL(con, sqlstatement)
       Case 101
         ExecuteSQL(con, "IF NOT EXISTS(SELECT * FROM Product WHERE ProductID=9) INSERT INTO Product (ProductID, ProductName) VALUES (9, 'Odoo')")
+      Case 102
+        ' frmStoredProcs reads the compatible versions of a stored procedure from this table, the
+        ' counterpart of ViewProductVersion (step 26).
+        sqlstatement = "IF NOT EXISTS(SELECT Name FROM sysobjects WHERE type='U' AND Name='StoredProcProductVersion') "
+        sqlstatement = sqlstatement & "CREATE TABLE [dbo].[StoredProcProductVersion](" & vbCrLf
+        sqlstatement = sqlstatement & vbTab & "[ID] [int] IDENTITY(1,1) NOT NULL," & vbCrLf
+        sqlstatement = sqlstatement & vbTab & "[FKStoredProcID] [int] NULL," & vbCrLf
+        sqlstatement = sqlstatement & vbTab & "[FKProductVersionID] [int] NULL" & vbCrLf
+        sqlstatement = sqlstatement & ") ON [PRIMARY]" & vbCrLf
+        ExecuteSQL(con, sqlstatement)
 
     End Select
 

@@ -180,4 +180,18 @@ Namespace DevExpress.XtraEditors
         Inherits Splitter
     End Class
 
+    ''' <summary>
+    ''' Mono finds a binding's "(property)Changed" event by exact case, so a binding on "text" or
+    ''' "checked" never writes back on change as it does on .NET; the editors write such bindings
+    ''' back themselves.
+    ''' </summary>
+    Friend Module BindingWriteBack
+        Friend Sub WriteBindingsBack(control As Control, propertyName As String)
+            For Each b As Binding In control.DataBindings
+                If b.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged AndAlso b.PropertyName <> propertyName AndAlso
+                   String.Equals(b.PropertyName, propertyName, StringComparison.OrdinalIgnoreCase) Then b.WriteValue()
+            Next
+        End Sub
+    End Module
+
 End Namespace

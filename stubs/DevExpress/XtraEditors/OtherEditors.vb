@@ -50,6 +50,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnCheckedChanged(e As EventArgs)
             MyBase.OnCheckedChanged(e)
+            WriteBindingsBack(Me, "Checked")
             _props.RaiseCheckedChanged(Me)
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             _props.RaiseEditValueChanged(Me)

@@ -74,10 +74,12 @@ Namespace DevExpress.XtraEditors
                 End If
                 _editValue = Text
                 MyBase.OnTextChanged(e)
+                WriteBindingsBack(Me, "Text")
                 OnEditValueChanged()
                 Return
             End If
             MyBase.OnTextChanged(e)
+            WriteBindingsBack(Me, "Text")
         End Sub
 
         Protected Overridable Sub OnEditValueChanged()
