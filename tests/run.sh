@@ -2,6 +2,8 @@
 # Runs the test suite under Mono and Xvfb; the last line is "N passed, N failed".
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
+# The Firebird and PostgreSQL servers of the business-system tests (started unless they run).
+bash tests/servers.sh start || echo "tests/servers.sh start failed"
 WORK=$(mktemp -d)
 export XDG_DATA_HOME=$WORK/data XDG_CONFIG_HOME=$WORK/config
 RUNNER=$(ls -d ~/.nuget/packages/nunit.consolerunner/*/tools/nunit3-console.exe | tail -1)

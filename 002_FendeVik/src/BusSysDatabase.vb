@@ -1334,6 +1334,8 @@ Public Class BusSysDatabase
                 Return "Advanced Business Manager"
             Case BusinessSystems.Accpac
                 Return "Sage 300 ERP / Accpac"
+            Case BusinessSystems.Exo
+                Return "Exo"
             Case BusinessSystems.SAPB1
                 Return "SAP B1"
             Case BusinessSystems.Odoo
