@@ -54,6 +54,10 @@ Public Class BusinessSystemTests
         Database.Instance.SQLExecuteNonQuery("DELETE FROM Settings")
         Restart()
         ProductVersions.Instance.GetProductVersions()
+        ' The admins logged in here are logged out again (ReportingApp only ever sets its flags).
+        For Each fi In GetType(ReportingApp).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(Boolean))
+            fi.SetValue(ReportingApp.Instance, False)
+        Next
         FbConnection.ClearAllPools()
         Try
             FbConnection.DropDatabase(FbAdmin & FbFile)
