@@ -177,21 +177,23 @@ Public Class BusinessSystemTests
         Assert.Fail(name & " not listed")
     End Sub
 
-    Private Function Query(kind As BusinessSystems, sql As String) As DataTable
-        Dim con As Data.Common.DbConnection
-        Select Case kind
-            Case BusinessSystems.Ostendo : con = New FbConnection(Bus.ConnectionString())
-            Case BusinessSystems.Odoo : con = New Npgsql.NpgsqlConnection(Bus.ConnectionString())
-            Case Else : con = New SqlClient.SqlConnection(Bus.ConnectionString())
+    ''' <summary>The business database as the program connects to it.</summary>
+    Private Function BusConnection() As Data.Common.DbConnection
+        Select Case Bus.DatabaseType
+            Case DatabaseTypes.Firebird : Return New FbConnection(Bus.ConnectionString())
+            Case DatabaseTypes.Postgres : Return New Npgsql.NpgsqlConnection(Bus.ConnectionString())
+            Case Else : Return New SqlClient.SqlConnection(Bus.ConnectionString())
         End Select
+    End Function
+
+    Private Shared Function Query(con As Data.Common.DbConnection, sql As String) As DataTable
         Using con
             con.Open()
-            Using cmd = con.CreateCommand()
-                cmd.CommandText = sql
-                Dim t As New DataTable
-                t.Load(cmd.ExecuteReader())
-                Return t
-            End Using
+            Dim cmd = con.CreateCommand()
+            cmd.CommandText = sql
+            Dim t As New DataTable
+            t.Load(cmd.ExecuteReader())
+            Return t
         End Using
     End Function
 
@@ -225,8 +227,8 @@ Public Class BusinessSystemTests
                 StringAssert.Contains("'pssSNAPSP" & name & "' has now been added", Ui.Messages(0))
             End If
         End Using
-        Assert.AreEqual(3, Query(kind, "SELECT * FROM pssSNAP" & name).Rows(0)(1))
-        If procSql IsNot Nothing Then Assert.AreEqual(3, Query(kind, String.Format(runProc, name)).Rows(0)(1))
+        Assert.AreEqual(3, Query(BusConnection(), "SELECT * FROM pssSNAP" & name).Rows(0)(1))
+        If procSql IsNot Nothing Then Assert.AreEqual(3, Query(BusConnection(), String.Format(runProc, name)).Rows(0)(1))
     End Sub
 
     <Test>
@@ -242,15 +244,7 @@ Public Class BusinessSystemTests
             Bus.FBServer = "localhost"
             Bus.FBDatabase = file
             Bus.CheckFirebirdLogin()
-            Dim rights As New List(Of String)
-            Using con As New FbConnection(FbAdmin & file), cmd As New FbCommand("SELECT TRIM(RDB$RELATION_NAME) || ':' || TRIM(RDB$PRIVILEGE) FROM RDB$USER_PRIVILEGES WHERE RDB$USER='REPORTING'", con)
-                con.Open()
-                Using r = cmd.ExecuteReader()
-                    While r.Read()
-                        rights.Add(r.GetString(0))
-                    End While
-                End Using
-            End Using
+            Dim rights = Query(New FbConnection(FbAdmin & file), "SELECT TRIM(RDB$RELATION_NAME) || ':' || TRIM(RDB$PRIVILEGE) FROM RDB$USER_PRIVILEGES WHERE RDB$USER='REPORTING'").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))
             CollectionAssert.IsSubsetOf({"RDB$ADMIN:M", "STOCK:S", "STOCK:I", "STOCKCOUNT:X"}, rights)
         Finally
             FbConnection.ClearAllPools()
@@ -280,7 +274,7 @@ Public Class BusinessSystemTests
             AppDomain.Unload(domain)
             IO.File.Delete(exe)
         End Try
-        Dim row = Query(BusinessSystems.Vision, "SELECT Path, Icon FROM [admin].[ExternalApplication] WHERE GroupName='AlroNix' AND Title='Snapshot'").Rows(0)
+        Dim row = Query(BusConnection(), "SELECT Path, Icon FROM [admin].[ExternalApplication] WHERE GroupName='AlroNix' AND Title='Snapshot'").Rows(0)
         Assert.AreEqual(exe, row("Path"))
         CollectionAssert.AreEqual(IO.File.ReadAllBytes(IO.Path.Combine(AppInfo.ExeLocationDirectoryOnly(), "Snapshot.ico")), row("Icon"))
     End Sub
