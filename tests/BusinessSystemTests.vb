@@ -62,6 +62,8 @@ Public Class BusinessSystemTests
         Try
             FbConnection.DropDatabase(FbAdmin & FbFile)
         Catch ex As FbException
+            ' The program's version reads leave their connections open: the file goes instead.
+            IO.File.Delete(FbFile)
         End Try
         Npgsql.NpgsqlConnection.ClearAllPools()
         Using con As New Npgsql.NpgsqlConnection(PgAdmin & "postgres")
