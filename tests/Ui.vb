@@ -8,7 +8,6 @@ Public Module Ui
 
     Private ReadOnly Expected As New List(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly Handled As New HashSet(Of Form)
-    Private WithEvents Poll As Timer
     Private Failure As Exception
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -30,27 +29,30 @@ Public Module Ui
     End Sub
 
     Private Sub Expect(match As Func(Of Form, Boolean), action As Action(Of Form))
-        Expected.Add(Tuple.Create(match, action))
-        If Poll Is Nothing Then
-            Poll = New Timer With {.Interval = 50}
-        End If
-        Poll.Start()
-    End Sub
-
-    Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Handled.Contains(f) OrElse Expected.Count = 0 Then Continue For
-            Dim hit = Expected.FirstOrDefault(Function(x) x.Item1.Invoke(f))
-            If hit Is Nothing Then Continue For
-            Expected.Remove(hit)
-            Handled.Add(f)
-            Try
-                hit.Item2.Invoke(f)
-            Catch ex As Exception
-                If Failure Is Nothing Then Failure = ex
-                If f.Modal Then f.DialogResult = DialogResult.Abort Else f.Close()
-            End Try
-        Next
+        ' One timer per expected form: a timer doesn't tick again while its own tick runs, so a
+        ' dialog opened by an action is answered by the next expectation's timer.
+        Dim expectation = Tuple.Create(match, action)
+        Expected.Add(expectation)
+        Dim poll As New Timer With {.Interval = 50}
+        AddHandler poll.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If Not f.Visible OrElse Handled.Contains(f) OrElse Not match(f) Then Continue For
+                    If Expected.First(Function(x) x.Item1.Invoke(f)) IsNot expectation Then Continue For
+                    poll.Stop()
+                    Expected.Remove(expectation)
+                    Handled.Add(f)
+                    Try
+                        action(f)
+                    Catch ex As Exception
+                        If Failure Is Nothing Then Failure = ex
+                        If f.Modal Then f.DialogResult = DialogResult.Abort Else f.Close()
+                    End Try
+                    poll.Dispose()
+                    Exit For
+                Next
+            End Sub
+        poll.Start()
     End Sub
 
     ''' <summary>
@@ -60,14 +62,18 @@ Public Module Ui
     Public Sub Run(action As Action)
         Failure = Nothing
         Messages.Clear()
-        action()
-        Dim until = Now.AddSeconds(10)
-        While Expected.Count > 0 AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Dim missing = Expected.Count
-        Expected.Clear()
+        Dim missing As Integer
+        Try
+            action()
+            Dim until = Now.AddSeconds(10)
+            While Expected.Count > 0 AndAlso Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+        Finally
+            missing = Expected.Count
+            Expected.Clear()
+        End Try
         If Failure IsNot Nothing Then Throw New Exception("A dialog action failed: " & Failure.Message, Failure)
         Assert.AreEqual(0, missing, "forms expected but never shown; messages: " & String.Join(" | ", Messages))
     End Sub
