@@ -79,6 +79,41 @@ Public Class StartTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The program itself, started with /AUTOLOGIN and a saved login, reaches frmMain_Load, whose
+    ''' licence check (refused by the licensing stand-in) holds it at the trial form. It runs as a
+    ''' process of its own because a refused check ends the process.
+    ''' </summary>
+    <Test>
+    Public Sub TheLicenceCheckHoldsTheStartAtTheTrialForm()
+        AddUser("licensee")
+        Using login As New frmLogin
+            login.Show()
+            login.txtUsername.Text = "licensee"
+            login.txtPassword.Text = "pw-licensee"
+            login.checkeditSavePassword.Checked = True
+            login.cmdLogin.PerformClick()
+        End Using
+        Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", ".."))
+        Dim service = Process.Start(New ProcessStartInfo("mono", "stubs/LicensingService/bin/StandInHost.exe 8091 stubs/LicensingService stubs/LicensingService/data") With {.WorkingDirectory = root, .UseShellExecute = False})
+        Dim program = Process.Start(New ProcessStartInfo("mono", "003_FendeVik/src/bin/Debug/net48/FendeVik.exe /AUTOLOGIN:1") With {.WorkingDirectory = root, .UseShellExecute = False})
+        Try
+            Dim shown = False
+            For i = 1 To 120
+                Using windows = Process.Start(New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    shown = windows.StandardOutput.ReadToEnd().Contains("Activate your free 14 day trial")
+                End Using
+                If shown OrElse program.HasExited Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.IsTrue(shown, "the trial form shows")
+            Assert.IsFalse(program.HasExited, "the start waits in the licence check")
+        Finally
+            If Not program.HasExited Then program.Kill()
+            If Not service.HasExited Then service.Kill()
+        End Try
+    End Sub
+
     <Test>
     Public Sub AdminOpensLoginManagement()
         AddUser("anna")
