@@ -337,7 +337,7 @@ Partial Public Class frmMain
 
     Private Sub BarButtonItem16_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem16.ItemClick
         ' The customer list is loaded only when this button is clicked, not at startup.
-        gcCustomers.DataSource = oCustomers.LoadCustomersList
+        gcCustomers.DataSource = oCustomers.LoadCustomersList(True)
     End Sub
     Private Sub BarButtonItem17_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem17.ItemClick
         CopyDashboard(gridViewDashboards)
