@@ -1,6 +1,5 @@
 ' Settings and Customers jobs behind the licence check: logins and their custom parameters, user
 ' and role dashboard permissions, roles, custom connections and the partner's customer list.
-Imports System.Reflection
 Imports DevExpress.XtraGrid.Views.Grid
 
 <TestFixture, Timeout(120000)>
@@ -10,7 +9,7 @@ Public Class UserMaintenanceTests
     ''' <summary>Clears the signed-in user: ReportingApp only ever sets its flags.</summary>
     <OneTimeTearDown>
     Public Sub LogOut()
-        For Each p In GetType(ReportingApp).GetProperties(BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each p In GetType(ReportingApp).GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             p.SetValue(ReportingApp.Instance, If(p.PropertyType Is GetType(Boolean), CObj(False), If(p.PropertyType Is GetType(Integer), CObj(0), "")))
         Next
     End Sub
@@ -28,11 +27,26 @@ Public Class UserMaintenanceTests
         Assert.Fail(value & " not listed")
     End Sub
 
+    Private Shared Sub SetParam(t As DataTable, name As String, value As String)
+        Dim r = t.Select("ParameterName='" & name & "'").FirstOrDefault()
+        If r Is Nothing Then r = t.NewRow() : r("ParameterName") = name : t.Rows.Add(r)
+        If value Is Nothing Then r.Delete() Else r("ParameterValue") = value
+    End Sub
+
     ''' <summary>The user's value for a dashboard's hidden parameter, looked up as the viewer does.</summary>
     Private Shared Function Param(userId As Integer, name As String) As String
         Dim id = CustomParameters.Instance.GetCustomParameterID(userId, name)
         Return If(id > 0, New CustomParameter(id).ParameterValue, Nothing)
     End Function
+
+    ''' <summary>Ticks Allowed for the dashboard in the permissions dialog and saves.</summary>
+    Private Shared Sub Allow(d As Dashboard, allowed As Boolean)
+        Ui.WhenShown(Of frmPermissions)(
+            Sub(f)
+                DirectCast(f.gcPermissions.DataSource, DataTable).Select("FKDashboardID=" & d.ID)(0)("Allowed") = allowed
+                f.cmdOK.PerformClick()
+            End Sub)
+    End Sub
 
     <Test>
     Public Sub AdminAddsEditsAndDeletesALoginWithCustomParameters()
@@ -41,48 +55,45 @@ Public Class UserMaintenanceTests
         Using main = OpenMain()
             Ui.WhenShown(Of frmLoginManagement)(
                 Sub(m)
-                    Ui.WhenShown(Of frmLoginAdd)(Sub(f)
-                                                     f.txtUsername.Text = "lm-bea" : f.txtDisplayName.Text = "Bea"
-                                                     f.txtPassword.Text = "pw-lm-bea" : f.txtPasswordConfirmation.Text = "pw-lm-bea"
-                                                     f.CheckEditDashEditor.Checked = True : f.txtRoleDD.EditValue = roleId
-                                                     Dim t = DirectCast(f.gcParameters.DataSource, DataTable)
-                                                     t.Rows.Add(t.NewRow()) : t.Rows(0)("ParameterName") = "Branch" : t.Rows(0)("ParameterValue") = "1"
-                                                     t.Rows.Add(t.NewRow()) : t.Rows(1)("ParameterName") = "Region" : t.Rows(1)("ParameterValue") = "North"
-                                                     f.cmdOK.PerformClick()
-                                                 End Sub)
+                    Ui.WhenShown(Of frmLoginAdd)(
+                        Sub(f)
+                            f.txtUsername.Text = "lm-bea" : f.txtDisplayName.Text = "Bea"
+                            f.txtPassword.Text = "pw-lm-bea" : f.txtPasswordConfirmation.Text = "pw-lm-bea"
+                            f.CheckEditDashEditor.Checked = True : f.txtRoleDD.EditValue = roleId
+                            SetParam(f.gcParameters.DataSource, "Branch", "1") : SetParam(f.gcParameters.DataSource, "Region", "North")
+                            f.cmdOK.PerformClick()
+                        End Sub)
                     m.cmdAdd.PerformClick()
                     Pick(m.gvLogins, "username", "lm-bea")
-                    Ui.WhenShown(Of frmLoginAdd)(Sub(f)
-                                                     Assert.IsTrue(f.CheckEditDashEditor.Checked)
-                                                     f.txtDisplayName.Text = "Bea B"
-                                                     Dim t = DirectCast(f.gcParameters.DataSource, DataTable)
-                                                     t.Select("ParameterName='Branch'")(0)("ParameterValue") = "2"
-                                                     t.Select("ParameterName='Region'")(0).Delete()
-                                                     t.Rows.Add(t.NewRow()) : t.Rows(2)("ParameterName") = "Area" : t.Rows(2)("ParameterValue") = "A"
-                                                     f.cmdOK.PerformClick()
-                                                 End Sub)
+                    Ui.WhenShown(Of frmLoginAdd)(
+                        Sub(f)
+                            Assert.IsTrue(f.CheckEditDashEditor.Checked)
+                            f.txtDisplayName.Text = "Bea B"
+                            SetParam(f.gcParameters.DataSource, "Branch", "2") : SetParam(f.gcParameters.DataSource, "Region", Nothing)
+                            SetParam(f.gcParameters.DataSource, "Area", "A")
+                            f.cmdOK.PerformClick()
+                        End Sub)
                     m.cmdEdit.PerformClick()
                     m.cmdExit.PerformClick()
                 End Sub)
             Ui.Run(Sub() main.bbiManageLogins.PerformClick())
         End Using
         Dim id = CInt(db.SQLExecuteScalar("SELECT id FROM Users WHERE username='lm-bea'"))
-        Assert.AreEqual("Bea B", db.SQLExecuteScalar("SELECT displayname FROM Users WHERE id=@id", db.Parameter("id", id)))
+        Assert.AreEqual({"Bea B", roleId}, db.SQLExecuteDataTable("SELECT displayname, roleid FROM Users WHERE id=@id", db.Parameter("id", id)).Rows(0).ItemArray)
         Assert.AreEqual({"2", Nothing, "A"}, {Param(id, "Branch"), Param(id, "Region"), Param(id, "Area")})
-        Assert.AreEqual(roleId, db.SQLExecuteScalar("SELECT roleid FROM Users WHERE id=@id", db.Parameter("id", id)))
         LogInAs("lm-bea")
         Assert.AreEqual(id, ReportingApp.Instance.UserID)
-        Assert.IsTrue(ReportingApp.Instance.IsDashEditor)
-        Assert.IsFalse(ReportingApp.Instance.IsAdmin)
+        Assert.IsTrue(ReportingApp.Instance.IsDashEditor And Not ReportingApp.Instance.IsAdmin)
 
         LogInAs("lm-admin")
         Using main = OpenMain()
-            Ui.WhenShown(Of frmLoginManagement)(Sub(m)
-                                                    Pick(m.gvLogins, "username", "lm-bea")
-                                                    Ui.AnswerMessage(DialogResult.Yes)
-                                                    m.cmdDelete.PerformClick()
-                                                    m.cmdExit.PerformClick()
-                                                End Sub)
+            Ui.WhenShown(Of frmLoginManagement)(
+                Sub(m)
+                    Pick(m.gvLogins, "username", "lm-bea")
+                    Ui.AnswerMessage(DialogResult.Yes)
+                    m.cmdDelete.PerformClick()
+                    m.cmdExit.PerformClick()
+                End Sub)
             Ui.Run(Sub() main.bbiManageLogins.PerformClick())
         End Using
         Assert.AreEqual(0, CInt(db.SQLExecuteScalar("SELECT COUNT(*) FROM Users WHERE username='lm-bea'")))
@@ -91,34 +102,38 @@ Public Class UserMaintenanceTests
     <Test>
     Public Sub DuplicateNamesAndNonAdminsAreRefused()
         AddUser("dup-admin") : AddUser("dup-taken", False) : LogInAs("dup-admin")
-        Assert.IsTrue(db.SQLExecuteNonQuery("INSERT INTO Roles (rolename, isadmin) VALUES ('dup-role', 0)"), db.LastError)
+        db.SQLExecuteNonQuery("INSERT INTO Roles (rolename, isadmin) VALUES ('dup-role', 0)")
         Using main = OpenMain()
-            Ui.WhenShown(Of frmLoginManagement)(Sub(m)
-                                                    Ui.WhenShown(Of frmLoginAdd)(Sub(f)
-                                                                                     f.txtUsername.Text = "dup-taken" : f.txtDisplayName.Text = "Other"
-                                                                                     f.txtPassword.Text = "secret" : f.txtPasswordConfirmation.Text = "secret"
-                                                                                     Ui.AnswerMessage()
-                                                                                     f.cmdOK.PerformClick()
-                                                                                     f.cmdExit.PerformClick()
-                                                                                 End Sub)
-                                                    m.cmdAdd.PerformClick()
-                                                    m.cmdExit.PerformClick()
-                                                End Sub)
+            Ui.WhenShown(Of frmLoginManagement)(
+                Sub(m)
+                    Ui.WhenShown(Of frmLoginAdd)(
+                        Sub(f)
+                            f.txtUsername.Text = "dup-taken" : f.txtDisplayName.Text = "Other"
+                            f.txtPassword.Text = "secret" : f.txtPasswordConfirmation.Text = "secret"
+                            Ui.AnswerMessage()
+                            f.cmdOK.PerformClick()
+                            f.cmdExit.PerformClick()
+                        End Sub)
+                    m.cmdAdd.PerformClick()
+                    m.cmdExit.PerformClick()
+                End Sub)
             Ui.Run(Sub() main.bbiManageLogins.PerformClick())
-            StringAssert.Contains("User already exists", Ui.Messages.Single())
+            StringAssert.StartsWith("User already exists", Ui.Messages.Single())
 
-            Ui.WhenShown(Of frmRolesPermissionManagement)(Sub(m)
-                                                              Ui.WhenShown(Of frmRoleAdd)(Sub(f)
-                                                                                              f.txtRole.Text = "dup-role"
-                                                                                              Ui.AnswerMessage()
-                                                                                              f.cmdOK.PerformClick()
-                                                                                              f.cmdExit.PerformClick()
-                                                                                          End Sub)
-                                                              m.cmdAddNewRole.PerformClick()
-                                                              m.cmdExit.PerformClick()
-                                                          End Sub)
+            Ui.WhenShown(Of frmRolesPermissionManagement)(
+                Sub(m)
+                    Ui.WhenShown(Of frmRoleAdd)(
+                        Sub(f)
+                            f.txtRole.Text = "dup-role"
+                            Ui.AnswerMessage()
+                            f.cmdOK.PerformClick()
+                            f.cmdExit.PerformClick()
+                        End Sub)
+                    m.cmdAddNewRole.PerformClick()
+                    m.cmdExit.PerformClick()
+                End Sub)
             Ui.Run(Sub() main.bbiManageRolePermissions.PerformClick())
-            StringAssert.Contains("Role already exists", Ui.Messages.Single())
+            StringAssert.StartsWith("Role already exists", Ui.Messages.Single())
         End Using
         Assert.AreEqual(1, CInt(db.SQLExecuteScalar("SELECT COUNT(*) FROM Users WHERE username='dup-taken'")))
         Assert.AreEqual(1, CInt(db.SQLExecuteScalar("SELECT COUNT(*) FROM Roles WHERE rolename='dup-role'")))
@@ -140,15 +155,13 @@ Public Class UserMaintenanceTests
         For Each allowed In {True, False}
             LogInAs("perm-admin")
             Using main = OpenMain()
-                Ui.WhenShown(Of frmPermissionManagement)(Sub(m)
-                                                             Pick(m.gvLogins, "id", userId)
-                                                             Ui.WhenShown(Of frmPermissions)(Sub(f)
-                                                                                                 DirectCast(f.gcPermissions.DataSource, DataTable).Select("FKDashboardID=" & d.ID)(0)("Allowed") = allowed
-                                                                                                 f.cmdOK.PerformClick()
-                                                                                             End Sub)
-                                                             m.cmdDashboardPermissions.PerformClick()
-                                                             m.cmdExit.PerformClick()
-                                                         End Sub)
+                Ui.WhenShown(Of frmPermissionManagement)(
+                    Sub(m)
+                        Pick(m.gvLogins, "id", userId)
+                        Allow(d, allowed)
+                        m.cmdDashboardPermissions.PerformClick()
+                        m.cmdExit.PerformClick()
+                    End Sub)
                 Ui.Run(Sub() main.bbiManagePermissions.PerformClick())
             End Using
             LogInAs("perm-user")
@@ -164,24 +177,23 @@ Public Class UserMaintenanceTests
         Using main = OpenMain()
             Ui.WhenShown(Of frmRolesPermissionManagement)(
                 Sub(m)
-                    Ui.WhenShown(Of frmRoleAdd)(Sub(f)
-                                                    f.txtRole.Text = "role-clerk" : f.CheckEditDashCreator.Checked = True
-                                                    f.cmdOK.PerformClick()
-                                                    roleId = f.id
-                                                End Sub)
+                    Ui.WhenShown(Of frmRoleAdd)(
+                        Sub(f)
+                            f.txtRole.Text = "role-clerk" : f.CheckEditDashCreator.Checked = True
+                            f.cmdOK.PerformClick()
+                            roleId = f.id
+                        End Sub)
                     m.cmdAddNewRole.PerformClick()
                     Pick(m.gvRoles, "rolename", "role-clerk")
-                    Ui.WhenShown(Of frmRoleAdd)(Sub(f)
-                                                    Assert.IsTrue(f.CheckEditDashCreator.Checked)
-                                                    f.txtRole.Text = "role-clerks" : f.CheckEditDashMigrator.Checked = True
-                                                    f.cmdOK.PerformClick()
-                                                End Sub)
+                    Ui.WhenShown(Of frmRoleAdd)(
+                        Sub(f)
+                            Assert.IsTrue(f.CheckEditDashCreator.Checked)
+                            f.txtRole.Text = "role-clerks" : f.CheckEditDashMigrator.Checked = True
+                            f.cmdOK.PerformClick()
+                        End Sub)
                     m.cmdEditRole.PerformClick()
                     Pick(m.gvRoles, "rolename", "role-clerks")
-                    Ui.WhenShown(Of frmPermissions)(Sub(f)
-                                                        DirectCast(f.gcPermissions.DataSource, DataTable).Select("FKDashboardID=" & d.ID)(0)("Allowed") = True
-                                                        f.cmdOK.PerformClick()
-                                                    End Sub)
+                    Allow(d, True)
                     m.cmdDashboardPermissions.PerformClick()
                     m.cmdExit.PerformClick()
                 End Sub)
@@ -189,19 +201,19 @@ Public Class UserMaintenanceTests
         End Using
         TestServer.AddUser("role-user", "pw-role-user", roleId)
         LogInAs("role-user")
-        Assert.AreEqual(roleId, ReportingApp.Instance.RoleID)
-        Assert.IsTrue(ReportingApp.Instance.IsDashCreator AndAlso ReportingApp.Instance.IsDashMigrator)
-        Assert.IsFalse(ReportingApp.Instance.IsAdmin OrElse ReportingApp.Instance.IsDashEditor)
-        Assert.IsTrue(ReportingApp.Instance.AllowedToRunDashboard(d.ID))
+        Dim app = ReportingApp.Instance
+        Assert.AreEqual({roleId, True, True, False, False}, {app.RoleID, app.IsDashCreator, app.IsDashMigrator, app.IsDashEditor, app.IsAdmin})
+        Assert.IsTrue(app.AllowedToRunDashboard(d.ID))
 
         LogInAs("role-admin")
         Using main = OpenMain()
-            Ui.WhenShown(Of frmRolesPermissionManagement)(Sub(m)
-                                                              Pick(m.gvRoles, "rolename", "role-clerks")
-                                                              Ui.AnswerMessage(DialogResult.Yes)
-                                                              m.cmdDeleteRole.PerformClick()
-                                                              m.cmdExit.PerformClick()
-                                                          End Sub)
+            Ui.WhenShown(Of frmRolesPermissionManagement)(
+                Sub(m)
+                    Pick(m.gvRoles, "rolename", "role-clerks")
+                    Ui.AnswerMessage(DialogResult.Yes)
+                    m.cmdDeleteRole.PerformClick()
+                    m.cmdExit.PerformClick()
+                End Sub)
             Ui.Run(Sub() main.bbiManageRolePermissions.PerformClick())
         End Using
         Assert.AreEqual(0, CInt(db.SQLExecuteScalar("SELECT COUNT(*) FROM Roles WHERE id=@r", db.Parameter("r", roleId))))
@@ -217,19 +229,21 @@ Public Class UserMaintenanceTests
         Using main = OpenMain()
             Ui.WhenShown(Of frmCustomConnections)(
                 Sub(m)
-                    Ui.WhenShown(Of frmCustomConnectionsAdd)(Sub(f)
-                                                                 f.txtConnectionName.Text = "cc-sales" : f.memoConnectionString.Text = "Server=one"
-                                                                 f.lueDashboards.EditValue = d.ID
-                                                                 f.cmdOK.PerformClick()
-                                                             End Sub)
+                    Ui.WhenShown(Of frmCustomConnectionsAdd)(
+                        Sub(f)
+                            f.txtConnectionName.Text = "cc-sales" : f.memoConnectionString.Text = "Server=one"
+                            f.lueDashboards.EditValue = d.ID
+                            f.cmdOK.PerformClick()
+                        End Sub)
                     m.cmdAdd.PerformClick()
                     Assert.AreEqual("Server=one", stored())
                     Pick(m.gvCustomConnections, "ConnectionName", "cc-sales")
-                    Ui.WhenShown(Of frmCustomConnectionsAdd)(Sub(f)
-                                                                 Assert.AreEqual(d.ID, f.lueDashboards.EditValue)
-                                                                 f.memoConnectionString.Text = "Server=two"
-                                                                 f.cmdOK.PerformClick()
-                                                             End Sub)
+                    Ui.WhenShown(Of frmCustomConnectionsAdd)(
+                        Sub(f)
+                            Assert.AreEqual(d.ID, f.lueDashboards.EditValue)
+                            f.memoConnectionString.Text = "Server=two"
+                            f.cmdOK.PerformClick()
+                        End Sub)
                     m.cmdEdit.PerformClick()
                     Assert.AreEqual("Server=two", stored())
                     Pick(m.gvCustomConnections, "ConnectionName", "cc-sales")
@@ -243,10 +257,9 @@ Public Class UserMaintenanceTests
     End Sub
 
     <Test>
-    Public Sub PartnerRefreshListsTheStoredCustomers()
+    Public Sub PartnerRefreshListsCustomersStoredSinceTheLastRefresh()
         AddUser("cust-admin") : LogInAs("cust-admin")
-        Dim licence = FendeVik.Licensing.License.Instance
-        licence.SnapshotPartner = True
+        FendeVik.Licensing.License.Instance.SnapshotPartner = True
         Try
             Using main = OpenMain()
                 Assert.IsTrue(main.rpCustomers.Visible)
@@ -258,7 +271,7 @@ Public Class UserMaintenanceTests
                 Assert.AreEqual("SRV\TWO", main.gvCustomers.GetRowCellValue(main.gvCustomers.FocusedRowHandle, "ServerAndInstanceName"))
             End Using
         Finally
-            licence.SnapshotPartner = False
+            FendeVik.Licensing.License.Instance.SnapshotPartner = False
         End Try
     End Sub
 
