@@ -27,10 +27,13 @@ Public Class UserMaintenanceTests
         Assert.Fail(value & " not listed")
     End Sub
 
-    Private Shared Sub SetParam(t As DataTable, name As String, value As String)
-        Dim r = t.Select("ParameterName='" & name & "'").FirstOrDefault()
-        If r Is Nothing Then r = t.NewRow() : r("ParameterName") = name : t.Rows.Add(r)
-        If value Is Nothing Then r.Delete() Else r("ParameterValue") = value
+    ''' <summary>Types a parameter into the grid, appending a row with the navigator; Nothing removes it.</summary>
+    Private Shared Sub SetParam(f As frmLoginAdd, name As String, value As String)
+        Dim nav = f.ControlNavigator1.Controls.Cast(Of Button)()
+        Dim v = f.gvParameters
+        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Where(Function(h) name.Equals(v.GetRowCellValue(h, "ParameterName"))).DefaultIfEmpty(-1).First()
+        If v.FocusedRowHandle < 0 Then nav.First(Function(b) b.Text = "+").PerformClick() : v.GetFocusedDataRow()("ParameterName") = name
+        If value Is Nothing Then nav.First(Function(b) b.Text = "-").PerformClick() Else v.GetFocusedDataRow()("ParameterValue") = value
     End Sub
 
     ''' <summary>The user's value for a dashboard's hidden parameter, looked up as the viewer does.</summary>
@@ -60,7 +63,7 @@ Public Class UserMaintenanceTests
                             f.txtUsername.Text = "lm-bea" : f.txtDisplayName.Text = "Bea"
                             f.txtPassword.Text = "pw-lm-bea" : f.txtPasswordConfirmation.Text = "pw-lm-bea"
                             f.CheckEditDashEditor.Checked = True : f.txtRoleDD.EditValue = roleId
-                            SetParam(f.gcParameters.DataSource, "Branch", "1") : SetParam(f.gcParameters.DataSource, "Region", "North")
+                            SetParam(f, "Branch", "1") : SetParam(f, "Region", "North")
                             f.cmdOK.PerformClick()
                         End Sub)
                     m.cmdAdd.PerformClick()
@@ -69,8 +72,8 @@ Public Class UserMaintenanceTests
                         Sub(f)
                             Assert.IsTrue(f.CheckEditDashEditor.Checked)
                             f.txtDisplayName.Text = "Bea B"
-                            SetParam(f.gcParameters.DataSource, "Branch", "2") : SetParam(f.gcParameters.DataSource, "Region", Nothing)
-                            SetParam(f.gcParameters.DataSource, "Area", "A")
+                            SetParam(f, "Branch", "2") : SetParam(f, "Region", Nothing)
+                            SetParam(f, "Area", "A")
                             f.cmdOK.PerformClick()
                         End Sub)
                     m.cmdEdit.PerformClick()

@@ -235,12 +235,12 @@ End Namespace
 
 Namespace DevExpress.XtraEditors
 
-    ''' <summary>A record navigator: first/previous/next/last buttons over a grid's rows.</summary>
+    ''' <summary>A record navigator: first/previous/next/last, append (+) and remove (-) buttons over a grid's rows.</summary>
     Public Class ControlNavigator
         Inherits FlowLayoutPanel
 
         Public Sub New()
-            For Each spec In {"|<", "<", ">", ">|"}
+            For Each spec In {"|<", "<", ">", ">|", "+", "-"}
                 Dim b As New Button With {.Text = spec, .Width = 30, .Height = 22, .Margin = New Padding(0)}
                 AddHandler b.Click, AddressOf Navigate
                 Controls.Add(b)
@@ -253,12 +253,15 @@ Namespace DevExpress.XtraEditors
             Dim grid = TryCast(NavigatableControl, DevExpress.XtraGrid.GridControl)
             If grid Is Nothing Then Return
             Dim view = TryCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-            If view Is Nothing OrElse view.RowCount = 0 Then Return
+            If view Is Nothing Then Return
+            If DirectCast(sender, Button).Text = "+" Then view.AppendRow() : Return
+            If view.RowCount = 0 Then Return
             Select Case DirectCast(sender, Button).Text
                 Case "|<" : view.FocusedRowHandle = 0
                 Case "<" : view.FocusedRowHandle = Math.Max(0, view.FocusedRowHandle - 1)
                 Case ">" : view.FocusedRowHandle = Math.Min(view.RowCount - 1, view.FocusedRowHandle + 1)
                 Case ">|" : view.FocusedRowHandle = view.RowCount - 1
+                Case "-" : view.RemoveFocusedRow()
             End Select
         End Sub
     End Class

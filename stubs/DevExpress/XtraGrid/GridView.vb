@@ -590,6 +590,23 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If s IsNot Nothing Then s.ClearSelection()
         End Sub
 
+        ''' <summary>The navigator's append: a new row at the end of the data source, focused.</summary>
+        Friend Sub AppendRow()
+            Dim b = TryCast(_list, IBindingList)
+            If b Is Nothing OrElse Not b.AllowNew Then Return
+            Dim item = b.AddNew()
+            Dim edit = TryCast(item, IEditableObject)
+            If edit IsNot Nothing Then edit.EndEdit()
+            _dataDirty = True
+            EnsureData()
+            FocusedRowHandle = _rows.IndexOf(_list.IndexOf(item))
+        End Sub
+
+        ''' <summary>The navigator's remove: deletes the focused row from the data source.</summary>
+        Friend Sub RemoveFocusedRow()
+            If IsDataRow(FocusedRowHandle) Then _list.RemoveAt(_rows(_focused))
+        End Sub
+
         Public Sub RefreshData()
             LayoutChanged(True)
         End Sub
