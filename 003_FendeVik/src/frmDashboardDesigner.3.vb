@@ -341,6 +341,9 @@ Partial Public Class frmDashboardDesigner
                         oCMD.Parameters.AddWithValue("ViewID", newDashboardViewID)
                         oCMD.ExecuteNonQuery()
                     Next
+                    For Each newDashboardStoredProcID As Integer In dlg.DashboardStoredProcs
+                        oDatabase.SQLExecuteNonQuery("INSERT INTO DashboardRequiredStoredProcs (FKDashboardID, FKStoredProcID) VALUES (@DashboardID, @StoredProcID)", oDatabase.Parameter("DashboardID", _DashboardID), oDatabase.Parameter("StoredProcID", newDashboardStoredProcID))
+                    Next
                     oCMD.Dispose()
 
 

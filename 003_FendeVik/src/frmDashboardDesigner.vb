@@ -260,9 +260,9 @@ Partial Public Class frmDashboardDesigner
 
 #Region " Properties "
 
-    Private oDatabase As Database
-    Private oBusSysDatabase As BusSysDatabase
-    Private oLicense As FendeVik.Licensing.License
+    Private oDatabase As Database = Database.Instance
+    Private oBusSysDatabase As BusSysDatabase = BusSysDatabase.Instance
+    Private oLicense As FendeVik.Licensing.License = FendeVik.Licensing.License.Instance
 
     Private _DashboardID As Integer
     Private _DashboardName As String

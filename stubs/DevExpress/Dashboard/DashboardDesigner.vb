@@ -12,6 +12,7 @@ Namespace DevExpress.DashboardWin
 
     Public Class DashboardDesigner
         Inherits UserControl
+        Implements IServiceProvider
 
         Private _dashboard As Dashboard
         Private ReadOnly _renderer As DashboardRenderer
@@ -56,6 +57,11 @@ Namespace DevExpress.DashboardWin
             AddHandler b.Click, Sub(s, e) action()
             bar.Controls.Add(b)
         End Sub
+
+        ''' <summary>The designer serves the backstage buttons (ServiceProvider) with its own services.</summary>
+        Private Function ProvideService(serviceType As Type) As Object Implements IServiceProvider.GetService
+            Return GetService(serviceType)
+        End Function
 
         Public Property AllowPrintDashboardItems As Boolean
         Public ReadOnly Property Appearance As New AppearanceObject()
@@ -244,6 +250,7 @@ Namespace DevExpress.DashboardWin.Bars
     ''' <summary>Connects dashboard bar items to a designer: clicking one runs its command there.</summary>
     Public Class DashboardBarController
         Inherits Component
+        Implements ISupportInitialize
 
         Private _control As DashboardDesigner
 
@@ -261,6 +268,12 @@ Namespace DevExpress.DashboardWin.Bars
                 _control = value
             End Set
         End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Friend Sub Hook(item As BarItem)
             AddHandler item.ItemClick, Sub(s, e) If _control IsNot Nothing Then _control.Execute(item)
@@ -285,9 +298,16 @@ Namespace DevExpress.DashboardWin.Bars
     ''' <summary>Connects text-box editor items to a designer: kept, the stand-in has no text-box items.</summary>
     Public Class TextBoxEditorBarController
         Inherits Component
+        Implements ISupportInitialize
 
         Public ReadOnly Property BarItems As New BarItemList()
         Public Property Designer As DashboardDesigner
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     ''' <summary>The backstage (file) view of the designer: an empty panel in the stand-in.</summary>

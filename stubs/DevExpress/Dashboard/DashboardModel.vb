@@ -204,9 +204,6 @@ Namespace DevExpress.DashboardCommon
                     sql.ComponentName = Attr(ds, "ComponentName")
                     sql.DataProcessingMode = If(Attr(ds, "DataProcessingMode") = "Server", DataProcessingMode.Server, DataProcessingMode.Client)
                     If ds.HasAttribute("CommandTimeout") Then sql.ConnectionOptions.CommandTimeout = Integer.Parse(ds.GetAttribute("CommandTimeout"), Inv)
-                    If connNode IsNot Nothing AndAlso connNode.HasAttribute("ConnectionString") AndAlso Not (TypeOf sql.ConnectionParameters Is ServerConnectionParameters) Then
-                        sql.Connection.ConnectionString = connNode.GetAttribute("ConnectionString")
-                    End If
                     For Each q As XmlElement In ds.SelectNodes("Query")
                         sql.Queries.Add(New CustomSqlQuery(Attr(q, "Name"), q.InnerText))
                     Next
