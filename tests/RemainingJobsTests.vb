@@ -17,6 +17,7 @@ Public Class RemainingJobsTests
     <TearDown>
     Public Sub NoPartner()
         License.Instance.SnapshotPartner = False
+        License.Instance.LicenseXML = ""
     End Sub
 
     ''' <summary>Focuses and selects the row the user clicks on; returns its item.</summary>
@@ -96,12 +97,185 @@ Public Class RemainingJobsTests
             Pick(main.gvStoredProcs, "spSam2")
             Ui.AnswerMessage()
             Ui.Run(Sub() main.bbiStoredProcCopy.PerformClick())
+            frmMain.remoteWebService.Url = Service("ReportingService", "ReportingAppWebService.asmx")
+            Pick(main.gvStoredProcs, Names(main.gvStoredProcs).Single(Function(n) n.Contains("Copy")))
+            Ui.AnswerMessage(DialogResult.Yes)
+            Ui.Run(Sub() main.bbiStoredProcDelete.PerformClick())
             main.bbiStoredProcRefresh.PerformClick()
-            Assert.AreEqual(2, Names(main.gvStoredProcs).Length)
+            Assert.AreEqual({"spSam2"}, Names(main.gvStoredProcs))
             Dim sp = New StoredProc(CType(Pick(main.gvStoredProcs, "spSam2"), StoredProc).ID)
             Assert.AreEqual("AS SELECT 32", sp.StoredProcData.Single().SQL)
             Assert.IsTrue(sp.IsCommon)
         End Using
     End Sub
+
+    ' The web-service stand-ins (stubs/LicensingService, stubs/ReportingService), started once.
+    Private Shared ReadOnly Services As New Dictionary(Of String, Process)
+
+    Private Shared Function Service(name As String, asmx As String) As String
+        Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "stubs", name))
+        If Not Services.ContainsKey(name) Then
+            Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            l.Start()
+            Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+            l.Stop()
+            Dim data = If(name = "LicensingService", IO.Path.Combine(root, "data"), IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & port))
+            Services(name) = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root, "bin", "StandInHost.exe") & """ " & port & " """ & root & """ """ & data & """") With {.UseShellExecute = False})
+            Services(name).StartInfo.Arguments = "http://127.0.0.1:" & port & "/" & asmx
+            For i = 1 To 100
+                Try
+                    Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(200)
+                End Try
+            Next
+        End If
+        Return Services(name).StartInfo.Arguments
+    End Function
+
+    <OneTimeTearDown>
+    Public Sub StopServices()
+        For Each p In Services.Values
+            If Not p.HasExited Then p.Kill() : p.WaitForExit()
+        Next
+        Services.Clear()
+    End Sub
+
+    ''' <summary>The licence part of frmMain_Load: the stored licence read into the licence object.</summary>
+    Private Sub LoadLicence(xml As String)
+        Dim db = Database.Instance, oLicense = License.Instance
+        oLicense.ApplicationProductName = frmMain.ApplicationLicenseName
+        oLicense.LicensePublicKey = frmMain.LicensePublicKey
+        db.SQLExecuteNonQuery("IF NOT EXISTS(SELECT * FROM licence WHERE ProductName=@p) INSERT INTO licence (ProductName) VALUES (@p)", db.Parameter("p", "Snapshot"))
+        db.SQLExecuteNonQuery("UPDATE licence SET License=@l WHERE ProductName=@p", db.Parameter("l", xml), db.Parameter("p", "Snapshot"))
+        oLicense.LicenseXML = db.SQLExecuteScalar("SELECT License FROM licence WHERE ProductName=@p", db.Parameter("p", "Snapshot")).ToString
+        oLicense.URL = Service("LicensingService", "Licensing.asmx")
+    End Sub
+
+    ' The licence screens. The ribbon's Load/View License opens frmShowLicense through
+    ' License.showLicense and then re-runs the check; with a refused licence that check can only
+    ' end the process (or ask again forever), so the tests open the screens as the licence code
+    ' does and ask the check itself without its dialogs.
+    <Test>
+    Public Sub LicenceScreenShowsStoredLicenceAndWebUnlockIsRefused()
+        LoadLicence("<License><Name>Lena Ltd</Name></License>")
+        Dim status = ""
+        Ui.WhenShown(Of frmShowLicense)(Sub(f)
+                                            status = f.LicenseStatusText.Text
+                                            f.BeginInvoke(Sub()
+                                                              f.SimpleButton1.PerformClick()
+                                                              f.btnOK.PerformClick()
+                                                          End Sub)
+                                        End Sub)
+        Ui.WhenShown(Of Licensing.frmWebUnlock)(Sub(f)
+                                                    f.txtCustomerName.Text = "Lena Ltd"
+                                                    f.txtSerialNumber.Text = "L-1"
+                                                    f.BeginInvoke(Sub()
+                                                                      f.cmdUnlock.PerformClick()
+                                                                      f.cmdCancel.PerformClick()
+                                                                  End Sub)
+                                                End Sub)
+        Ui.AnswerMessage()
+        Ui.Run(Sub() License.Instance.showLicense())
+        Assert.AreEqual("The License has become corrupt or contained invalid data.", status)
+        StringAssert.Contains("Unable to process web unlock", Ui.Messages.Single())
+        Dim problem = ""
+        Assert.IsFalse(License.Instance.CheckLicense(False, problem))
+        Assert.AreEqual("Your license could not be found, or is now invalid/inactive.", problem)
+    End Sub
+
+    <Test>
+    Public Sub TrialFormListsCountriesAndPartnersAndTrialIsRefused()
+        LoadLicence("")
+        Dim trial As New frmActivateTrial
+        Ui.WhenShown(Of frmActivateTrial)(Sub(f)
+                                              f.txtCustomerName.Text = "Tia Ltd"
+                                              f.txtContactName.Text = "Tia"
+                                              f.txtEmailAddress.Text = "tia@tia.example"
+                                              f.lueCountry.EditValue = CType(f.lueCountry.Properties.DataSource, DataTable).Rows(0)("CountryName")
+                                              f.lueCustomers.EditValue = CType(f.lueCustomers.Properties.DataSource, DataTable).Rows(0)("CustomerID")
+                                              f.cmdRequestTrial.PerformClick()
+                                          End Sub)
+        Ui.Run(Sub() Assert.AreEqual(DialogResult.OK, trial.ShowDialog()))
+        ' What LicenseLoop does with the form's answer: the stand-in refuses the trial.
+        With License.Instance
+            .CustomerName = trial.txtCustomerName.Text
+            .ContactName = trial.txtContactName.Text
+            .EmailAddress = trial.txtEmailAddress.Text
+            .Country = trial.lueCountry.EditValue
+            .PartnerID = trial.lueCustomers.EditValue
+            Assert.IsFalse(CallPrivate(License.Instance, "ActivateTrial"))
+            Assert.AreEqual(License.LicenseStatus.MissingLicenseFile, .GetLicenseStatusEnum())
+        End With
+        trial.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub OldLicenceScreenOpensAndItsWebUnlockIsRefused()
+        frmMain.remoteWebService.Url = Service("ReportingService", "ReportingAppWebService.asmx")
+        Dim status = ""
+        Ui.WhenShown(Of FendeVik.frmShowLicence)(Sub(f)
+                                                     status = f.LicenceStatusText.Text
+                                                     f.BeginInvoke(Sub()
+                                                                       f.SimpleButton1.PerformClick()
+                                                                       f.btnOK.PerformClick()
+                                                                   End Sub)
+                                                 End Sub)
+        Ui.WhenShown(Of FendeVik.frmWebUnlock)(Sub(f)
+                                                   f.txtCustomerName.Text = "Otto Ltd"
+                                                   f.txtSerialNumber.Text = "O-1"
+                                                   f.BeginInvoke(Sub()
+                                                                     f.cmdUnlock.PerformClick()
+                                                                     f.cmdCancel.PerformClick()
+                                                                 End Sub)
+                                               End Sub)
+        Ui.AnswerMessage()
+        Using old As New FendeVik.frmShowLicence
+            Ui.Run(Sub() old.ShowDialog())
+        End Using
+        StringAssert.StartsWith("The licence", status)
+        StringAssert.Contains("Unable to process web unlock", Ui.Messages.Single())
+    End Sub
+
+    <Test>
+    Public Sub SubscriptionFormOpens()
+        AddUser("paul")
+        LogIn("paul")
+        Using main = OpenMain()
+            Ui.WhenShown(Of frmBuy)(Sub(f) f.Close())
+            Ui.Run(Sub() main.PurchaseBtn.PerformClick())
+        End Using
+    End Sub
+
+    Private Sub WaitFor(done As Func(Of Boolean))
+        Dim until = Now.AddSeconds(20)
+        While Not done() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Test>
+    Public Sub SkinGalleryChangesSkin()
+        AddUser("sky")
+        LogIn("sky")
+        Using main = OpenMain()
+            DevExpress.XtraBars.Helpers.SkinHelper.InitSkinGallery(main.RibbonGalleryBarItemSkinSelector, True)
+            main.ribbonControl1.SelectedPage = main.rpSettings
+            Dim box As ComboBox = Nothing
+            WaitFor(Function()
+                        box = Descendants(main).OfType(Of ComboBox).FirstOrDefault(Function(c) c.Items.Count > 0 AndAlso TypeOf c.Items(0) Is DevExpress.XtraBars.Ribbon.GalleryItem)
+                        Return box IsNot Nothing
+                    End Function)
+            box.SelectedIndex = box.FindStringExact("The Bezier")
+            Assert.AreEqual("The Bezier", DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName)
+        End Using
+    End Sub
+
+    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
+    End Function
 
 End Class
