@@ -7,7 +7,7 @@ bash tests/servers.sh start || echo "tests/servers.sh start failed"
 WORK=$(mktemp -d)
 export XDG_DATA_HOME=$WORK/data XDG_CONFIG_HOME=$WORK/config
 RUNNER=$(ls -d ~/.nuget/packages/nunit.consolerunner/*/tools/nunit3-console.exe | tail -1)
-xvfb-run -a mono --debug "$RUNNER" tests/bin/Debug/net48/FendeVik.Tests.dll --work="$WORK" --noheader > "$WORK/out.txt" 2>&1
+xvfb-run -a mono --debug "$RUNNER" tests/bin/Debug/net48/FendeVik.Tests.dll --inprocess --work="$WORK" --noheader > "$WORK/out.txt" 2>&1
 status=$?
 cat "$WORK/out.txt"
 line=$(grep -m1 "Test Count:" "$WORK/out.txt")
