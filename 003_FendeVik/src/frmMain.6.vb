@@ -310,6 +310,7 @@ Partial Public Class frmMain
                     'Get the latest product versions
                     UpdateWaitFormDesc("Refreshing Product Versions")
                     ProductVersions.Instance.GetProductVersions()
+                    Categories.Instance.GetCategories()
 
                     UpdateWaitFormDesc("Refreshing views")
                     Me.RefreshViews()
