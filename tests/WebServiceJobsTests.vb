@@ -23,7 +23,7 @@ Public Class WebServiceJobsTests
         l.Stop()
         Data = IO.Path.Combine(IO.Path.GetTempPath(), "reporting-" & port)
         IO.Directory.CreateDirectory(Data)
-        Write("Customers", <Customers><Customer><CustomerID><%= CustomerID %></CustomerID><CustomerName><%= Customer %></CustomerName><SerialNumber><%= Serial %></SerialNumber></Customer></Customers>)
+        Write("Customers", Rec("Customer", "CustomerID", CustomerID, "CustomerName", Customer, "SerialNumber", Serial))
         Proc = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(svc, "bin", "StandInHost.exe") & """ " & port & " """ & svc & """ """ & Data & """") With {.UseShellExecute = False})
         Url = "http://127.0.0.1:" & port & "/ReportingAppWebService.asmx"
         frmMain.remoteWebService.Url = Url
@@ -78,17 +78,23 @@ Public Class WebServiceJobsTests
         If Data IsNot Nothing AndAlso IO.Directory.Exists(Data) Then IO.Directory.Delete(Data, True)
     End Sub
 
-    Private Sub Write(name As String, x As XElement)
-        x.Save(IO.Path.Combine(Data, name & ".xml"))
+    ''' <summary>A data file of the service: a root holding these rows.</summary>
+    Private Sub Write(name As String, ParamArray rows As Object())
+        Call New XElement("Rows", rows).Save(IO.Path.Combine(Data, name & ".xml"))
     End Sub
 
-    Private Function Rows(name As String) As IEnumerable(Of XElement)
-        Dim f = IO.Path.Combine(Data, name & ".xml")
-        Return If(IO.File.Exists(f), XElement.Load(f).Elements(), Enumerable.Empty(Of XElement)())
+    ''' <summary>One row: element tag with columns given as name, value, name, value...</summary>
+    Private Shared Function Rec(tag As String, ParamArray cells As Object()) As XElement
+        Return New XElement(tag, Enumerable.Range(0, cells.Length \ 2).Select(Function(i) New XElement(CStr(cells(2 * i)), cells(2 * i + 1))))
     End Function
 
-    Private Shared Function Enc(text As String) As String
-        Return Encryption.Encrypt_Data(text)
+    ''' <summary>The rows the Snapshot database holds now, so that an update keeps them.</summary>
+    Private Shared Function Mirror(tag As String, sql As String) As IEnumerable(Of XElement)
+        Return Database.Instance.SQLExecuteDataTable(sql).Rows.Cast(Of DataRow).Select(Function(r) New XElement(tag, r.Table.Columns.Cast(Of DataColumn).Select(Function(c) New XElement(c.ColumnName, r(c)))))
+    End Function
+
+    Private Function Rows(name As String) As IEnumerable(Of XElement)
+        Return XElement.Load(IO.Path.Combine(Data, name & ".xml")).Elements()
     End Function
 
     Private Function OpenAs(user As String) As frmMain
@@ -100,27 +106,20 @@ Public Class WebServiceJobsTests
     <Test>
     Public Sub WebUpdateBringsDashboardsViewsAndProcedures()
         Dim db = Database.Instance
-        ' The service's common lists: those the database has now (so other tests keep theirs) and Exo's.
-        Write("Products", <Products><%= From r In db.SQLExecuteDataTable("SELECT * FROM Product WHERE ProductID<>7").Rows.Cast(Of DataRow)
-                                         Select <Product><ProductID><%= r("ProductID") %></ProductID><ProductName><%= r("ProductName") %></ProductName></Product> %>
-                              <Product><ProductID>7</ProductID><ProductName>Exo Web</ProductName></Product></Products>)
-        Write("ProductVersions", <ProductVersions><%= From r In db.SQLExecuteDataTable("SELECT * FROM ProductVersions").Rows.Cast(Of DataRow)
-                                                       Select <ProductVersion><ProductVersionID><%= r("ProductVersionID") %></ProductVersionID><ProductID><%= r("ProductID") %></ProductID><VersionString><%= r("VersionString") %></VersionString></ProductVersion> %>
-                                     <ProductVersion><ProductVersionID>7701</ProductVersionID><ProductID>7</ProductID><VersionString>7.7</VersionString></ProductVersion></ProductVersions>)
-        Write("Categories", <Categories><%= From r In db.SQLExecuteDataTable("SELECT * FROM Category").Rows.Cast(Of DataRow)
-                                             Select <Category><CategoryID><%= r("CategoryID") %></CategoryID><CategoryName><%= r("CategoryName") %></CategoryName><ProductID><%= r("ProductID") %></ProductID></Category> %>
-                                <Category><CategoryID>7701</CategoryID><CategoryName>Web Sales</CategoryName><ProductID>7</ProductID></Category></Categories>)
-        Write("Dashboards", <Dashboards><Dashboard><DashboardID>7701</DashboardID><UniqueID>wd-7701</UniqueID><DashboardName>Web Dash</DashboardName>
-                                <Layout><%= Convert.ToBase64String(Encryption.Encrypt_Data(Text.Encoding.UTF8.GetBytes("<Dashboard><Title Text=""Web Dash"" /></Dashboard>"))) %></Layout>
-                                <ProductID>7</ProductID><CategoryID>7701</CategoryID></Dashboard></Dashboards>)
-        Write("Views", <Views><View><ViewID>1</ViewID><UniqueID>wv-1</UniqueID><ViewName>WebSales</ViewName><ProductID>7</ProductID></View></Views>)
-        Write("ViewData", <ViewDatas><ViewData><ViewUniqueID>wv-1</ViewUniqueID><SQL><%= Enc("SELECT 7 AS Seven") %></SQL><FKProductVersionID>7701</FKProductVersionID></ViewData></ViewDatas>)
-        Write("StoredProcs", <StoredProcs><StoredProc><StoredProcID>1</StoredProcID><UniqueID>wp-1</UniqueID><StoredProcName>WebTotals</StoredProcName><ProductID>7</ProductID></StoredProc></StoredProcs>)
-        Write("StoredProcData", <StoredProcDatas><StoredProcData><StoredProcUniqueID>wp-1</StoredProcUniqueID><SQL><%= Enc("AS SELECT 7 AS Seven") %></SQL><FKProductVersionID>7701</FKProductVersionID></StoredProcData></StoredProcDatas>)
-        Write("DashboardRequiredViews", <Links><DashboardRequiredView><DashboardUniqueID>wd-7701</DashboardUniqueID><ViewUniqueID>wv-1</ViewUniqueID></DashboardRequiredView></Links>)
-        Write("DashboardRequiredStoredProcs", <Links><DashboardRequiredStoredProc><DashboardUniqueID>wd-7701</DashboardUniqueID><StoredProcUniqueID>wp-1</StoredProcUniqueID></DashboardRequiredStoredProc></Links>)
+        ' The service's common lists: those the database has now (other tests keep theirs) and Exo's.
+        Write("Products", Mirror("Product", "SELECT * FROM Product WHERE ProductID<>7"), Rec("Product", "ProductID", 7, "ProductName", "Exo Web"))
+        Write("ProductVersions", Mirror("ProductVersion", "SELECT * FROM ProductVersions"), Rec("ProductVersion", "ProductVersionID", 7701, "ProductID", 7, "VersionString", "7.7"))
+        Write("Categories", Mirror("Category", "SELECT * FROM Category"), Rec("Category", "CategoryID", 7701, "CategoryName", "Web Sales", "ProductID", 7))
+        Dim layout = Encryption.Encrypt_Data(Text.Encoding.UTF8.GetBytes("<Dashboard />"))
+        Write("Dashboards", Rec("Dashboard", "DashboardID", 7701, "UniqueID", "wd-1", "DashboardName", "Web Dash", "Layout", Convert.ToBase64String(layout), "ProductID", 7, "CategoryID", 7701))
+        Write("Views", Rec("View", "ViewID", 1, "UniqueID", "wv-1", "ViewName", "WebSales", "ProductID", 7))
+        Write("ViewData", Rec("ViewData", "ViewUniqueID", "wv-1", "SQL", Encryption.Encrypt_Data("SELECT 7 AS Seven"), "FKProductVersionID", 7701))
+        Write("StoredProcs", Rec("StoredProc", "StoredProcID", 1, "UniqueID", "wp-1", "StoredProcName", "WebTotals", "ProductID", 7))
+        Write("StoredProcData", Rec("StoredProcData", "StoredProcUniqueID", "wp-1", "SQL", Encryption.Encrypt_Data("AS SELECT 7 AS Seven"), "FKProductVersionID", 7701))
+        Write("DashboardRequiredViews", Rec("DashboardRequiredView", "DashboardUniqueID", "wd-1", "ViewUniqueID", "wv-1"))
+        Write("DashboardRequiredStoredProcs", Rec("DashboardRequiredStoredProc", "DashboardUniqueID", "wd-1", "StoredProcUniqueID", "wp-1"))
         Call New Dashboard With {.Name = "Shown Seven", .Description = "", .Product = 7, .Category = 1, .Layout = Text.Encoding.UTF8.GetBytes("<Dashboard />")}.SaveToDB() ' on screen from the start
-        Using main = OpenAs("wendy")
+        Using main = OpenAs("ws7wendy")
             Ui.AnswerMessage()
             Ui.Run(Sub() main.bbiWebUpdateDashboards.PerformClick())
             Assert.AreEqual({"Update Complete: Update Complete."}, Ui.Messages.Select(Function(m) m.Trim()).ToArray())
@@ -129,7 +128,7 @@ Public Class WebServiceJobsTests
         Assert.AreEqual("7.7", Trim(db.SQLExecuteScalar("SELECT VersionString FROM ProductVersions WHERE ProductVersionID=7701")))
         Assert.AreEqual("Web Sales", Trim(db.SQLExecuteScalar("SELECT CategoryName FROM Category WHERE CategoryID=7701")))
         Dashboards.Instance.RefreshDashboards()
-        Dim dash = Dashboards.Instance.GetDashboards(False).Single(Function(d) d.UniqueID = "wd-7701")
+        Dim dash = Dashboards.Instance.GetDashboards(False).Single(Function(d) d.UniqueID = "wd-1")
         Assert.AreEqual({"WebSales"}, dash.Views.Select(Function(v) v.Name).ToArray())
         Assert.AreEqual({"WebTotals"}, dash.StoredProcs.Select(Function(p) p.Name).ToArray())
         Using c As New SqlClient.SqlConnection(BusSysDatabase.Instance.ConnectionString())
@@ -183,7 +182,7 @@ Public Class WebServiceJobsTests
     <Test>
     Public Sub MigratedItemsAreOnTheService()
         NewCustomItems("Mig", "")
-        Using main = OpenPartner("mia")
+        Using main = OpenPartner("ws7mia")
             Pick(main.gridviewViews, "MigView")
             Ui.Run(Sub() main.BarButtonItemMigrateView.PerformClick())
             Pick(main.gvStoredProcs, "MigProc")
@@ -204,10 +203,10 @@ Public Class WebServiceJobsTests
     <Test>
     Public Sub DeletedItemsAreGoneHereAndOnTheService()
         NewCustomItems("Del", "del-1")
-        Write("Dashboards", <Dashboards><Dashboard><DashboardID>1</DashboardID><UniqueID>del-1</UniqueID><DashboardName>DelDash</DashboardName><ProductID>7</ProductID><isCustom>true</isCustom><CustomerID><%= CustomerID %></CustomerID></Dashboard></Dashboards>)
-        Write("Views", <Views><View><ViewID>1</ViewID><UniqueID>del-1</UniqueID><ViewName>DelView</ViewName><ProductID>7</ProductID><isCustom>true</isCustom><CustomerID><%= CustomerID %></CustomerID></View></Views>)
-        Write("StoredProcs", <StoredProcs><StoredProc><StoredProcID>1</StoredProcID><UniqueID>del-1</UniqueID><StoredProcName>DelProc</StoredProcName><ProductID>7</ProductID><isCustom>true</isCustom><CustomerID><%= CustomerID %></CustomerID></StoredProc></StoredProcs>)
-        Using main = OpenPartner("dora")
+        For Each kind In {"Dashboard", "View", "StoredProc"}
+            Write(kind & "s", Rec(kind, kind & "ID", 1, "UniqueID", "del-1", kind & "Name", "Del" & kind, "ProductID", 7, "isCustom", True, "CustomerID", CustomerID))
+        Next
+        Using main = OpenPartner("ws7dora")
             Pick(main.gridviewCustomDashboards, "DelDash")
             Ui.AnswerMessage(DialogResult.Yes)
             Ui.Run(Sub() main.BarButtonItemDeleteCustomDashboard.PerformClick())
@@ -229,7 +228,7 @@ Public Class WebServiceJobsTests
         Dim d As New Dashboard With {.Name = "Stock Seven", .Description = "", .Product = 7, .Category = 1}
         d.Layout = Text.Encoding.UTF8.GetBytes("<Dashboard />")
         d.SaveToDB()
-        Using main = OpenPartner("cody")
+        Using main = OpenPartner("ws7cody")
             Pick(main.gridViewDashboards, "Stock Seven")
             Ui.AnswerMessage()
             Ui.Run(Sub() main.BarButtonItem17.PerformClick())
@@ -240,7 +239,7 @@ Public Class WebServiceJobsTests
 
     <Test>
     Public Sub DashboardRequestIsRecorded()
-        Using main = OpenAs("rita")
+        Using main = OpenAs("ws7rita")
             Ui.WhenShown(Of frmRequestDashboard)(Sub(f)
                                                      f.txtContactName.Text = "Rita"
                                                      f.txtContactEmail.Text = "rita@example.com"
