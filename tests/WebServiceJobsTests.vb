@@ -98,6 +98,7 @@ Public Class WebServiceJobsTests
     End Function
 
     Private Function OpenAs(user As String) As frmMain
+        frmMain.remoteWebService.Url = Url ' the proxy is shared with other fixtures' stand-ins
         AddUser(user)
         LogIn(user)
         Return OpenMain()
