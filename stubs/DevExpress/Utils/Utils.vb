@@ -1,6 +1,17 @@
 ' Stand-in for the remaining DevExpress.Utils, Utils.Drawing, Utils.Svg and Skins types the program sets.
 Namespace DevExpress.Utils
 
+    ''' <summary>The stand-in's collections that the designer code fills with AddRange.</summary>
+    Public Class RangeCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+
+        Public Sub AddRange(items As T())
+            For Each i In items
+                Add(i)
+            Next
+        End Sub
+    End Class
+
     Public Enum Locations
         [Default] = 0
         Left = 1

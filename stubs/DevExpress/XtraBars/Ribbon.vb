@@ -141,7 +141,7 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageGroupCollection
-        Inherits Collection(Of RibbonPageGroup)
+        Inherits DevExpress.Utils.RangeCollection(Of RibbonPageGroup)
 
         Private ReadOnly _page As RibbonPage
 
@@ -149,11 +149,6 @@ Namespace DevExpress.XtraBars.Ribbon
             _page = page
         End Sub
 
-        Public Sub AddRange(groups As RibbonPageGroup())
-            For Each g In groups
-                Add(g)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As RibbonPageGroup)
             item.Page = _page
@@ -208,7 +203,7 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageCollection
-        Inherits Collection(Of RibbonPage)
+        Inherits DevExpress.Utils.RangeCollection(Of RibbonPage)
 
         Private ReadOnly _ribbon As Func(Of RibbonControl)
 
@@ -216,11 +211,6 @@ Namespace DevExpress.XtraBars.Ribbon
             _ribbon = ribbon
         End Sub
 
-        Public Sub AddRange(pages As RibbonPage())
-            For Each p In pages
-                Add(p)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As RibbonPage)
             MyBase.InsertItem(index, item)
@@ -273,7 +263,7 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageCategoryCollection
-        Inherits Collection(Of RibbonPageCategory)
+        Inherits DevExpress.Utils.RangeCollection(Of RibbonPageCategory)
 
         Private ReadOnly _ribbon As RibbonControl
 
@@ -281,11 +271,6 @@ Namespace DevExpress.XtraBars.Ribbon
             _ribbon = ribbon
         End Sub
 
-        Public Sub AddRange(categories As RibbonPageCategory())
-            For Each c In categories
-                Add(c)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As RibbonPageCategory)
             MyBase.InsertItem(index, item)
@@ -296,7 +281,7 @@ Namespace DevExpress.XtraBars.Ribbon
 
     ''' <summary>The ribbon's items; removing one also takes it off the pages and status bar.</summary>
     Public Class RibbonBarItems
-        Inherits Collection(Of BarItem)
+        Inherits DevExpress.Utils.RangeCollection(Of BarItem)
 
         Private ReadOnly _ribbon As RibbonControl
 
@@ -304,11 +289,6 @@ Namespace DevExpress.XtraBars.Ribbon
             _ribbon = ribbon
         End Sub
 
-        Public Sub AddRange(items As BarItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As BarItem)
             item.Removed = False
@@ -560,13 +540,8 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class GalleryItemCollection
-        Inherits Collection(Of GalleryItem)
+        Inherits DevExpress.Utils.RangeCollection(Of GalleryItem)
 
-        Public Sub AddRange(items As GalleryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
     End Class
 
     Public Class GalleryItemGroup
@@ -581,13 +556,8 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class GalleryItemGroupCollection
-        Inherits Collection(Of GalleryItemGroup)
+        Inherits DevExpress.Utils.RangeCollection(Of GalleryItemGroup)
 
-        Public Sub AddRange(groups As GalleryItemGroup())
-            For Each g In groups
-                Add(g)
-            Next
-        End Sub
     End Class
 
     ''' <summary>The items of a gallery bar item.</summary>

@@ -77,13 +77,8 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Inherits Collection(Of EditorButton)
+        Inherits DevExpress.Utils.RangeCollection(Of EditorButton)
 
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b In buttons
-                Add(b)
-            Next
-        End Sub
     End Class
 
     Public Class LookUpColumnInfo
@@ -130,13 +125,8 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class LookUpColumnInfoCollection
-        Inherits Collection(Of LookUpColumnInfo)
+        Inherits DevExpress.Utils.RangeCollection(Of LookUpColumnInfo)
 
-        Public Sub AddRange(columns As LookUpColumnInfo())
-            For Each c In columns
-                Add(c)
-            Next
-        End Sub
 
         Default Public Overloads ReadOnly Property Item(fieldName As String) As LookUpColumnInfo
             Get

@@ -61,13 +61,8 @@ Namespace DevExpress.XtraEditors.Repository
     End Class
 
     Public Class RepositoryItemCollection
-        Inherits Collection(Of RepositoryItem)
+        Inherits DevExpress.Utils.RangeCollection(Of RepositoryItem)
 
-        Public Sub AddRange(items As RepositoryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
     End Class
 
     Public Class RepositoryItemTextEdit

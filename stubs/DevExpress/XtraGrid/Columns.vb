@@ -173,7 +173,7 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumnCollection
-        Inherits Collection(Of GridColumn)
+        Inherits DevExpress.Utils.RangeCollection(Of GridColumn)
 
         Private ReadOnly _view As GridView
 
@@ -209,11 +209,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return c
         End Function
 
-        Public Sub AddRange(columns As GridColumn())
-            For Each c In columns
-                Add(c)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
             item.View = _view
@@ -297,13 +292,8 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class GridColumnSummaryItemCollection
-        Inherits Collection(Of GridSummaryItem)
+        Inherits DevExpress.Utils.RangeCollection(Of GridSummaryItem)
 
-        Public Sub AddRange(items As GridSummaryItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
     End Class
 
     Public Class StyleFormatCondition
@@ -323,13 +313,8 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class StyleFormatConditionCollection
-        Inherits Collection(Of StyleFormatCondition)
+        Inherits DevExpress.Utils.RangeCollection(Of StyleFormatCondition)
 
-        Public Sub AddRange(items As StyleFormatCondition())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
     End Class
 
     ''' <summary>A detail level of a grid: kept, not shown.</summary>
@@ -344,17 +329,12 @@ Namespace DevExpress.XtraGrid
     End Class
 
     Public Class GridLevelNodeCollection
-        Inherits Collection(Of GridLevelNode)
+        Inherits DevExpress.Utils.RangeCollection(Of GridLevelNode)
 
-        Public Sub AddRange(nodes As GridLevelNode())
-            For Each n In nodes
-                Add(n)
-            Next
-        End Sub
     End Class
 
     Public Class ViewRepositoryCollection
-        Inherits Collection(Of BaseView)
+        Inherits DevExpress.Utils.RangeCollection(Of BaseView)
 
         Private ReadOnly _grid As GridControl
 
@@ -362,11 +342,6 @@ Namespace DevExpress.XtraGrid
             _grid = grid
         End Sub
 
-        Public Sub AddRange(views As BaseView())
-            For Each v In views
-                Add(v)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(index As Integer, item As BaseView)
             MyBase.InsertItem(index, item)
