@@ -115,22 +115,10 @@ Public Class RemainingJobsTests
     Private Shared Function Service(name As String, asmx As String) As String
         Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", "stubs", name))
         If Not Services.ContainsKey(name) Then
-            Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            l.Start()
-            Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-            l.Stop()
-            Dim data = If(name = "LicensingService", IO.Path.Combine(root, "data"), IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & port))
-            Services(name) = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root, "bin", "StandInHost.exe") & """ " & port & " """ & root & """ """ & data & """") With {.UseShellExecute = False})
+            Dim port As Integer
+            Services(name) = TestServer.StartStandIn("mono", Function(p) """" & IO.Path.Combine(root, "bin", "StandInHost.exe") & """ " & p & " """ & root & """ """ &
+                If(name = "LicensingService", IO.Path.Combine(root, "data"), IO.Path.Combine(IO.Path.GetTempPath(), name & "-" & p)) & """", port)
             Services(name).StartInfo.Arguments = "http://127.0.0.1:" & port & "/" & asmx
-            For i = 1 To 100
-                Try
-                    Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
-                    End Using
-                    Exit For
-                Catch ex As Net.Sockets.SocketException
-                    Threading.Thread.Sleep(200)
-                End Try
-            Next
         End If
         Return Services(name).StartInfo.Arguments
     End Function

@@ -13,13 +13,22 @@ Public Class TestServer
         Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", ".."))
         Dim dll = IO.Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net10.0", "SqlServerStandIn.dll")
         If Not IO.File.Exists(dll) Then Run("dotnet", "build """ & IO.Path.Combine(root, "stubs", "SqlServer", "SqlServer.vbproj") & """ -nologo -v q")
+        Dim port As Integer
+        Proc = StartStandIn("dotnet", Function(p) """" & dll & """ " & p & " """ & IO.Path.Combine(IO.Path.GetTempPath(), "part002-" & p) & """", port)
+        Folder = IO.Path.Combine(IO.Path.GetTempPath(), "part002-" & port)
+        Server = "127.0.0.1," & port
+        Assert.IsTrue(DatabaseUpgrade.CreateDB(Database.Instance.BuildConnectionString(Server, "", False, "sa", "x"), DbName))
+        Connect(DbName)
+    End Sub
+
+    ''' <summary>Starts a stand-in on a free port of 127.0.0.1 and waits until it listens.</summary>
+    Friend Shared Function StartStandIn(file As String, args As Func(Of Integer, String), ByRef port As Integer) As Process
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
-        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
-        Folder = IO.Path.Combine(IO.Path.GetTempPath(), "part002-" & port)
-        Proc = Process.Start(New ProcessStartInfo("dotnet", """" & dll & """ " & port & " """ & Folder & """") With {.UseShellExecute = False})
-        For i = 1 To 100
+        Dim started = Process.Start(New ProcessStartInfo(file, args(port)) With {.UseShellExecute = False})
+        For i = 1 To 150
             Try
                 Using c As New Net.Sockets.TcpClient("127.0.0.1", port)
                 End Using
@@ -28,10 +37,8 @@ Public Class TestServer
                 Threading.Thread.Sleep(200)
             End Try
         Next
-        Server = "127.0.0.1," & port
-        Assert.IsTrue(DatabaseUpgrade.CreateDB(Database.Instance.BuildConnectionString(Server, "", False, "sa", "x"), DbName))
-        Connect(DbName)
-    End Sub
+        Return started
+    End Function
 
     Private Shared Sub Run(file As String, args As String)
         Using p = Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False})

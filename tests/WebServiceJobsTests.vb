@@ -14,17 +14,13 @@ Public Class WebServiceJobsTests
     Public Sub StartService()
         Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", ".."))
         Dim svc = IO.Path.Combine(root, "stubs", "ReportingService")
-        If Not IO.File.Exists(IO.Path.Combine(svc, "bin", "StandInHost.exe")) Then
-            Process.Start(New ProcessStartInfo("dotnet", "build """ & IO.Path.Combine(svc, "ReportingService.vbproj") & """ -nologo -v q") With {.UseShellExecute = False}).WaitForExit()
-        End If
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        Data = IO.Path.Combine(IO.Path.GetTempPath(), "reporting-" & port)
-        IO.Directory.CreateDirectory(Data)
-        Write("Customers", Rec("Customer", "CustomerID", CustomerID, "CustomerName", Customer, "SerialNumber", Serial))
-        Proc = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(svc, "bin", "StandInHost.exe") & """ " & port & " """ & svc & """ """ & Data & """") With {.UseShellExecute = False})
+        Dim port As Integer
+        Proc = TestServer.StartStandIn("mono", Function(p)
+                                                   Data = IO.Path.Combine(IO.Path.GetTempPath(), "reporting-" & p)
+                                                   IO.Directory.CreateDirectory(Data)
+                                                   Write("Customers", Rec("Customer", "CustomerID", CustomerID, "CustomerName", Customer, "SerialNumber", Serial))
+                                                   Return """" & IO.Path.Combine(svc, "bin", "StandInHost.exe") & """ " & p & " """ & svc & """ """ & Data & """"
+                                               End Function, port)
         Url = "http://127.0.0.1:" & port & "/ReportingAppWebService.asmx"
         frmMain.remoteWebService.Url = Url
         Dim settings = CType(GetType(frmMain).Assembly.GetType("FendeVik.Settings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
