@@ -110,10 +110,10 @@ Public Class DashboardJobsTests
         CallPrivate(surface, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
     End Sub
 
-    ''' <summary>The rows a viewer shows for one dashboard item.</summary>
+    ''' <summary>The rows a viewer's grid shows for one dashboard item.</summary>
     Private Shared Function Rows(viewer As Control, item As String) As Integer
         Dim box = viewer.Controls.Find(item, True).First()
-        Return DirectCast(box.Controls.OfType(Of DevExpress.XtraGrid.GridControl).First().DataSource, DataTable).Rows.Count
+        Return CType(box.Controls.OfType(Of DevExpress.XtraGrid.GridControl).First().MainView, GridView).RowCount
     End Function
 
     <Test>

@@ -167,6 +167,7 @@ Namespace DevExpress.XtraGrid
                 If _mainView Is Nothing Then
                     _mainView = New GridView(Me)
                     ViewCollection.Add(_mainView)
+                    If _dataSource IsNot Nothing Then DirectCast(_mainView, GridView).DataSourceChanged()
                 End If
                 Return _mainView
             End Get
