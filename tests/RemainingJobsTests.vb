@@ -49,6 +49,7 @@ Public Class RemainingJobsTests
                                           f.lueCustomers.EditValue = customer
                                           f.LookUpEditAvailableVersions.EditValue = pv
                                           f.SimpleButtonAddSelectedVersion.PerformClick()
+                                          Assert.IsTrue(f.MemoEdit1.Enabled And f.lueCustomers.Visible, "the new version's SQL can be typed")
                                           f.MemoEdit1.Text = "SELECT 31"
                                           f.btnOK.PerformClick()
                                       End Sub)
@@ -83,6 +84,7 @@ Public Class RemainingJobsTests
                                                 f.txtName.Text = "spSam"
                                                 f.LookUpEditAvailableVersions.EditValue = pv
                                                 f.SimpleButtonAddSelectedVersion.PerformClick()
+                                                Assert.IsTrue(f.MemoEdit1.Enabled, "the new version's SQL can be typed")
                                                 f.MemoEdit1.Text = "AS SELECT 32"
                                                 f.btnOK.PerformClick()
                                             End Sub)
@@ -237,8 +239,8 @@ Public Class RemainingJobsTests
         End Using
     End Sub
 
-    Private Sub WaitFor(done As Func(Of Boolean))
-        Dim until = Now.AddSeconds(20)
+    Private Sub WaitFor(done As Func(Of Boolean), Optional seconds As Double = 20)
+        Dim until = Now.AddSeconds(seconds)
         While Not done() AndAlso Now < until
             Application.DoEvents()
             Threading.Thread.Sleep(20)
@@ -246,7 +248,7 @@ Public Class RemainingJobsTests
     End Sub
 
     <Test>
-    Public Sub SkinGalleryChangesSkin()
+    Public Sub SkinGalleryChangesTheFormsColours()
         AddUser("sky")
         LogIn("sky")
         Using main = OpenMain()
@@ -257,8 +259,42 @@ Public Class RemainingJobsTests
                         box = Descendants(main).OfType(Of ComboBox).FirstOrDefault(Function(c) c.Items.Count > 0 AndAlso TypeOf c.Items(0) Is DevExpress.XtraBars.Ribbon.GalleryItem)
                         Return box IsNot Nothing
                     End Function)
-            box.SelectedIndex = box.FindStringExact("The Bezier")
-            Assert.AreEqual("The Bezier", DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName)
+            box.SelectedIndex = box.FindStringExact("Office 2019 Black")
+            Using later As New frmLoginAdd()
+                later.Show()
+                For Each f As Control In {main, main.ribbonControl1, later, later.txtUsername}
+                    Assert.IsTrue(f.BackColor.GetBrightness() < 0.5 And f.ForeColor.GetBrightness() > 0.5, f.Name & " dark with light text")
+                Next
+            End Using
+            box.SelectedIndex = box.FindStringExact("Default")
+            Assert.AreEqual(SystemColors.Control.ToArgb(), main.BackColor.ToArgb())
+        End Using
+    End Sub
+
+    ''' <summary>Each ribbon page shows its groups' items inside the groups; a mouse click on one runs it.</summary>
+    <Test>
+    Public Sub RibbonItemsShowInTheirGroupsAndTakeMouseClicks()
+        Using main = OpenPartnerMain("ria")
+            For Each page In main.ribbonControl1.Pages.Where(Function(p) p.Visible)
+                main.ribbonControl1.SelectedPage = page
+                WaitFor(Function() False, 0.3)
+                For Each g In page.Groups.Where(Function(x) x.Visible)
+                    Dim box = main.ribbonControl1.Controls.Find("group" & g.Name, True).Single()
+                    For Each v In g.ItemLinks.SelectMany(Function(l) CType(Field(l.Item, "Views"), List(Of Control))).Where(Function(c) box.Contains(c) And c.Visible)
+                        Dim r = box.RectangleToClient(v.Parent.RectangleToScreen(v.Bounds))
+                        Assert.IsTrue(r.Width > 0 And r.Height > 0 And box.ClientRectangle.Contains(r), v.Text & " inside " & g.Text)
+                    Next
+                Next
+            Next
+            main.ribbonControl1.SelectedPage = main.rpDashboards
+            WaitFor(Function() False, 0.3)
+            Dim clicks = 0
+            AddHandler main.bbiRefreshDashboards.ItemClick, Sub() clicks += 1
+            Dim button = CType(Field(main.bbiRefreshDashboards, "Views"), List(Of Control)).Single(Function(c) Not c.IsDisposed)
+            Dim at = button.PointToScreen(New Point(button.Width \ 2, button.Height \ 2))
+            Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1").WaitForExit()
+            WaitFor(Function() clicks > 0)
+            Assert.AreEqual(1, clicks)
         End Using
     End Sub
 

@@ -198,15 +198,45 @@ Namespace DevExpress.LookAndFeel
         Skin = 4
     End Enum
 
-    ''' <summary>Skin settings: kept, not drawn.</summary>
+    ''' <summary>Skin settings. The default look-and-feel's skin colours the open forms and those loaded later: its
+    ''' background, its editors' background and its text; the default skin gives the system colours back.</summary>
     Public Class UserLookAndFeel
         Public Property Style As LookAndFeelStyle = LookAndFeelStyle.Skin
         Public Property UseDefaultLookAndFeel As Boolean = True
         Public Property UseWindowsXPTheme As Boolean
         Public Property SkinName As String = ""
 
+        ''' <summary>Background, editor background and text of each skin the skin gallery offers but the default.</summary>
+        Private Shared ReadOnly SkinColors As New Dictionary(Of String, Color()) From {
+            {"Office 2019 Colorful", {Color.FromArgb(222, 232, 246), Color.FromArgb(255, 255, 255), Color.FromArgb(0, 0, 0)}},
+            {"Office 2019 Black", {Color.FromArgb(45, 45, 48), Color.FromArgb(70, 70, 74), Color.FromArgb(240, 240, 240)}},
+            {"The Bezier", {Color.FromArgb(234, 228, 244), Color.FromArgb(255, 255, 255), Color.FromArgb(0, 0, 0)}},
+            {"Basic", {Color.FromArgb(248, 248, 248), Color.FromArgb(255, 255, 255), Color.FromArgb(0, 0, 0)}}}
+
         Public Sub SetSkinStyle(skinName As String)
             Me.SkinName = skinName
+            If Me IsNot _default Then Return
+            For Each f As Form In Application.OpenForms
+                ApplySkin(f)
+            Next
+        End Sub
+
+        Friend Shared ReadOnly Property Skinned As Boolean
+            Get
+                Return SkinColors.ContainsKey(_default.SkinName)
+            End Get
+        End Property
+
+        ''' <summary>Colours a control and those inside it with the default skin; colours the program chose stay.</summary>
+        Friend Shared Sub ApplySkin(c As Control)
+            Dim colors As Color() = Nothing
+            If Not SkinColors.TryGetValue(_default.SkinName, colors) Then colors = {SystemColors.Control, SystemColors.Window, SystemColors.ControlText}
+            Dim ours = Function(x As Color) x.IsSystemColor OrElse SkinColors.Values.Any(Function(s) s.Contains(x))
+            If ours(c.BackColor) Then c.BackColor = If(TypeOf c Is TextBoxBase OrElse TypeOf c Is ListControl, colors(1), colors(0))
+            If ours(c.ForeColor) Then c.ForeColor = colors(2)
+            For Each child As Control In c.Controls
+                ApplySkin(child)
+            Next
         End Sub
 
         Private Shared ReadOnly _default As New UserLookAndFeel()

@@ -427,7 +427,7 @@ Namespace DevExpress.XtraBars.Ribbon
                 Dim tab As New RadioButton With {.Appearance = Appearance.Button, .AutoSize = True, .Text = p.Text, .Checked = p Is current,
                                                  .FlatStyle = FlatStyle.Flat, .Margin = New Padding(1, 2, 1, 0), .Name = "tab" & p.Name}
                 tab.FlatAppearance.BorderSize = 0
-                tab.FlatAppearance.CheckedBackColor = SystemColors.ControlLightLight
+                tab.FlatAppearance.CheckedBackColor = _body.BackColor
                 AddHandler tab.Click, Sub(s, e)
                                           SelectedPage = page
                                           If SelectedPage IsNot page Then tab.Checked = False
@@ -443,10 +443,11 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
 
         Private Function MakeGroup(g As RibbonPageGroup) As Control
-            Dim box As New Panel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Margin = New Padding(2), .Enabled = g.Enabled,
-                                       .Padding = New Padding(0, 0, 0, 0), .BorderStyle = BorderStyle.FixedSingle, .Name = "group" & g.Name}
-            Dim caption As New Label With {.Text = g.Text, .Dock = DockStyle.Bottom, .TextAlign = ContentAlignment.MiddleCenter, .Height = 16, .ForeColor = SystemColors.GrayText}
-            Dim flow As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Dock = DockStyle.Top,
+            ' Items over the caption, stacked by a flow panel: Mono collapses an AutoSize panel around docked children.
+            Dim box As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Margin = New Padding(2), .Enabled = g.Enabled,
+                                                 .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BorderStyle = BorderStyle.FixedSingle, .Name = "group" & g.Name}
+            Dim caption As New Label With {.Text = g.Text, .Anchor = AnchorStyles.Left Or AnchorStyles.Right, .Margin = Padding.Empty, .TextAlign = ContentAlignment.MiddleCenter, .Height = 16, .ForeColor = SystemColors.GrayText}
+            Dim flow As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Margin = Padding.Empty,
                                                   .MinimumSize = New Size(60, 76)}
             For Each link In g.ItemLinks
                 If link.Item Is Nothing OrElse link.Item.Removed Then Continue For
@@ -499,7 +500,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Sub
     End Class
 
-    ''' <summary>A form with a ribbon at the top and a status bar at the bottom.</summary>
+    ''' <summary>A form with a ribbon at the top and a status bar at the bottom, in the default skin's colours.</summary>
     Public Class RibbonForm
         Inherits Form
 
@@ -508,6 +509,11 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property AllowFormGlass As DefaultBoolean
         Public Property RibbonVisibility As RibbonVisibility
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel()
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If DevExpress.LookAndFeel.UserLookAndFeel.Skinned Then DevExpress.LookAndFeel.UserLookAndFeel.ApplySkin(Me)
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
     ''' <summary>A panel of a backstage view.</summary>

@@ -13,11 +13,16 @@ Namespace DevExpress.XtraEditors
         Vertical = 3
     End Enum
 
-    ''' <summary>A plain WinForms Form.</summary>
+    ''' <summary>A plain WinForms Form in the default skin's colours.</summary>
     Public Class XtraForm
         Inherits Form
 
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel()
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If UserLookAndFeel.Skinned Then UserLookAndFeel.ApplySkin(Me)
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
     ''' <summary>A Label that sizes itself to its text unless AutoSizeMode says otherwise.</summary>
@@ -30,6 +35,7 @@ Namespace DevExpress.XtraEditors
             Appearance = New AppearanceObject()
             AddHandler Appearance.Changed, Sub(s, e) ApplyAppearance()
             AutoSize = True
+            FollowBindingSources(Me)
         End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
@@ -81,6 +87,7 @@ Namespace DevExpress.XtraEditors
             Appearance = New AppearanceObject()
             AddHandler Appearance.Changed, Sub(s, e) Appearance.ApplyTo(Me)
             ImageOptions = New SimpleButtonImageOptions(Me)
+            FollowBindingSources(Me)
         End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
@@ -191,6 +198,19 @@ Namespace DevExpress.XtraEditors
                 If b.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged AndAlso b.PropertyName <> propertyName AndAlso
                    String.Equals(b.PropertyName, propertyName, StringComparison.OrdinalIgnoreCase) Then b.WriteValue()
             Next
+        End Sub
+
+        ''' <summary>Mono's bindings don't follow their source's PropertyChanged either: the editors read such a binding again.</summary>
+        Friend Sub FollowBindingSources(control As Control)
+            AddHandler control.DataBindings.CollectionChanged,
+                Sub(s, e)
+                    Dim b = TryCast(e.Element, Binding)
+                    Dim source = TryCast(If(b Is Nothing, Nothing, b.DataSource), INotifyPropertyChanged)
+                    If e.Action <> CollectionChangeAction.Add OrElse source Is Nothing Then Return
+                    AddHandler source.PropertyChanged, Sub(o, p)
+                                                           If p.PropertyName = b.BindingMemberInfo.BindingField AndAlso b.Control Is control Then b.ReadValue()
+                                                       End Sub
+                End Sub
         End Sub
     End Module
 

@@ -128,6 +128,7 @@ Namespace DevExpress.XtraEditors
 
         Friend Sub New(properties As RepositoryItemLookUpEdit)
             _props = properties
+            FollowBindingSources(Me)
             DropDownStyle = ComboBoxStyle.DropDownList
             AddHandler _props.Changed, Sub(s, e) Fill()
         End Sub

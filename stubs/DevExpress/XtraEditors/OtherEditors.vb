@@ -20,6 +20,7 @@ Namespace DevExpress.XtraEditors
 
         Friend Sub New(properties As RepositoryItemCheckEdit)
             _props = properties
+            FollowBindingSources(Me)
             AddHandler _props.Changed, Sub(s, e) ApplyProperties()
             ApplyProperties()
         End Sub

@@ -23,6 +23,7 @@ Namespace DevExpress.XtraEditors
 
         Friend Sub New(properties As RepositoryItemTextEdit)
             _props = properties
+            FollowBindingSources(Me)
             AddHandler _props.Changed, Sub(s, e) ApplyProperties()
             ApplyProperties()
         End Sub
