@@ -101,13 +101,12 @@ Public Class DashboardJobsTests
         Return Enumerable.Range(0, view.RowCount).Any(Function(i) CType(view.GetRow(i), Dashboard).ID = id)
     End Function
 
-    ''' <summary>Right-clicks the focused row. Mono's ContextMenuStrip.Show(control, point) leaves
-    ''' SourceControl unset, where .NET sets it to the control, so it is set here as .NET does.</summary>
+    ''' <summary>Right-clicks the focused row; the dashboards menu opens.</summary>
     Private Shared Sub RightClick(view As GridView)
-        CallPrivate(CType(view.GridControl.FindForm(), frmMain).contextMenuStripDashboards, "SetSourceControl", view.GridControl)
         Dim surface = DirectCast(view.GridControl.Controls(0), DataGridView)
         Dim cell = surface.GetCellDisplayRectangle(0, surface.CurrentCell.RowIndex, False)
         CallPrivate(surface, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
+        Assert.IsTrue(CType(view.GridControl.FindForm(), frmMain).contextMenuStripDashboards.Visible, "menu open")
     End Sub
 
     ''' <summary>The rows a viewer's grid shows for one dashboard item.</summary>
@@ -235,7 +234,7 @@ Public Class DashboardJobsTests
     End Sub
 
     <Test>
-    Public Sub FavouritesAddedAndRemovedFromTheContextMenu()
+    Public Sub FavouritesAddedRemovedAndViewedFromTheContextMenu()
         Dim d = NewDashboard("Favourite " & n, False, User(True))
         Using main = OpenMain()
             Pick(main.gridViewDashboards, d.ID)
@@ -247,6 +246,11 @@ Public Class DashboardJobsTests
             main.toolStripMenuItemDashboardRemoveFavorite.PerformClick()
             Assert.IsFalse(Listed(main.gvFavoriteDashboards, d.ID))
             Assert.AreEqual(0, Count("SELECT COUNT(*) FROM DashboardFavorites WHERE FKDashboardID=@d", db.Parameter("d", d.ID)))
+            Pick(main.gridViewDashboards, d.ID)
+            RightClick(main.gridViewDashboards)
+            Ui.WhenShown(Of frmDashboardParameters)(Sub(f) f.cmdOK.PerformClick())
+            Ui.WhenShown(Of frmDashboardViewer)(Sub(f) Assert.AreEqual(1, Rows(f.DashboardViewer1, "Sales")))
+            Ui.Run(Sub() main.ToolStripMenuItemViewDashboard.PerformClick())
             main.contextMenuStripDashboards.Close()
         End Using
     End Sub

@@ -355,11 +355,15 @@ Partial Public Class frmMain
         ShowDashboardFavoritePopup(sender, e)
     End Sub
 
+    ' The grid the dashboards menu was opened on: Mono's ContextMenuStrip.Show(control, point) leaves SourceControl unset.
+    Private dashboardsMenuGrid As DevExpress.XtraGrid.GridControl
+
     ''' <summary>
     ''' A right click on a data row focuses that row first, so the favourite menu items act on it.
     ''' Add or Remove is shown depending on the row's current IsFavorite.
     ''' </summary>
     Private Sub ShowDashboardFavoritePopup(ByVal View As GridView, ByRef e As PopupMenuShowingEventArgs)
+        dashboardsMenuGrid = View.GridControl
         Dim hi As GridHitInfo = View.CalcHitInfo(e.Point)
         If hi.InDataRow() Then
             View.FocusedRowHandle = hi.RowHandle
@@ -406,7 +410,7 @@ Partial Public Class frmMain
     Private Sub toolStripMenuItemDashboardFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStripMenuItemDashboardFavorites.Click
         ' SourceControl is the grid control that the menu was shown on, so one handler serves both
         ' the stock and custom dashboard grids.
-        Dim source As DevExpress.XtraGrid.GridControl = CType(Me.contextMenuStripDashboards.SourceControl, DevExpress.XtraGrid.GridControl)
+        Dim source As DevExpress.XtraGrid.GridControl = CType(If(Me.contextMenuStripDashboards.SourceControl, dashboardsMenuGrid), DevExpress.XtraGrid.GridControl)
         Dim gridView1 As GridView = CType(source.FocusedView, GridView)
         ' The row is read before the handle check, but it is used only when the handle is
         ' non-negative and selected.
@@ -437,7 +441,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub toolStripMenuItemDashboardRemoveFavorite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStripMenuItemDashboardRemoveFavorite.Click
-        Dim source As DevExpress.XtraGrid.GridControl = CType(Me.contextMenuStripDashboards.SourceControl, DevExpress.XtraGrid.GridControl)
+        Dim source As DevExpress.XtraGrid.GridControl = CType(If(Me.contextMenuStripDashboards.SourceControl, dashboardsMenuGrid), DevExpress.XtraGrid.GridControl)
         Dim gridView1 As GridView = CType(source.FocusedView, GridView)
         Dim dashboard As Dashboard = CType(gridView1.GetRow(gridView1.FocusedRowHandle), Dashboard)
         Dim rowID As Integer = gridView1.FocusedRowHandle

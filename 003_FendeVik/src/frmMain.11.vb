@@ -314,13 +314,13 @@ Partial Public Class frmMain
     Private Sub ExpandAllGroupsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExpandAllGroupsToolStripMenuItem.Click
         ' The menu's source grid decides which view is expanded. This works for any dashboard grid
         ' the menu is attached to.
-        Dim ctrl As DevExpress.XtraGrid.GridControl = CType(contextMenuStripDashboards.SourceControl, DevExpress.XtraGrid.GridControl)
+        Dim ctrl As DevExpress.XtraGrid.GridControl = CType(If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid), DevExpress.XtraGrid.GridControl)
         Dim view As DevExpress.XtraGrid.Views.Grid.GridView = ctrl.FocusedView
         view.ExpandAllGroups()
     End Sub
 
     Private Sub ContractAllGroupsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContractAllGroupsToolStripMenuItem.Click
-        Dim ctrl As DevExpress.XtraGrid.GridControl = CType(contextMenuStripDashboards.SourceControl, DevExpress.XtraGrid.GridControl)
+        Dim ctrl As DevExpress.XtraGrid.GridControl = CType(If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid), DevExpress.XtraGrid.GridControl)
         Dim view As DevExpress.XtraGrid.Views.Grid.GridView = ctrl.FocusedView
         view.CollapseAllGroups()
     End Sub

@@ -152,14 +152,14 @@ Partial Public Class frmMain
     Private Sub ToolStripMenuItemViewDashboard_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemViewDashboard.Click
         ' SourceControl must be a GridControl for this cast to work, so the menu must be attached
         ' to a grid.
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         ViewDashboard(gridView)
     End Sub
 
     Private Sub ToolStripMenuItemNewDashboard_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItemNewDashboard.Click
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         ' New dashboards are refused on the community grid. Any other grid creates a custom one.
@@ -171,7 +171,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItemEditDashboard_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItemEditDashboard.Click
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         If gridView.Name.ToUpper = "gridViewDashboards".ToUpper Then
@@ -182,7 +182,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItemDeleteDashboard_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItemDeleteDashboard.Click
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         If gridView.Name.ToUpper = "gridViewDashboards".ToUpper Then
@@ -193,7 +193,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub contextMenuStripDashboards_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles contextMenuStripDashboards.Opening
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         ' View names are compared case-insensitively. The view item stays visible for every grid,
@@ -268,7 +268,7 @@ Partial Public Class frmMain
 
     Private Sub SetHomeDashboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetHomeDashboardToolStripMenuItem.Click
 
-        Dim dgControl As DevExpress.XtraGrid.GridControl = contextMenuStripDashboards.SourceControl
+        Dim dgControl As DevExpress.XtraGrid.GridControl = If(contextMenuStripDashboards.SourceControl, dashboardsMenuGrid)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = dgControl.FocusedView
 
         Dim rowSelected As Integer = gridView.FocusedRowHandle
