@@ -116,33 +116,21 @@ Public Class StartTests
 
     ''' <summary>
     ''' The update check at login (its own process: the version it compares is the program's
-    ''' own): the same version leaves Update off; a newer one shows the notice, and Update
-    ''' downloads the file named in update.xml. Both are served here, where FendeVik_UpdateURL points.
+    ''' own), against the update site stand-in (stubs/UpdateSite) served by a plain static server
+    ''' where FendeVik_UpdateURL points: the same version leaves Update off; a newer one shows the
+    ''' notice, and Update checks again, downloads the setup named in update.xml and starts it.
     ''' </summary>
     <Test>
-    Public Sub ANewerVersionAtLoginIsDownloaded()
+    Public Sub ANewerVersionAtLoginIsDownloadedAndStarted()
         Dim root = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", ".."))
+        Dim site = IO.Path.Combine(IO.Path.GetTempPath(), "update-site-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(site, "bin"))
+        IO.File.Copy(IO.Path.Combine(root, "stubs/UpdateSite/bin/SnapshotSetup.exe"), IO.Path.Combine(site, "bin/SnapshotSetup.exe"))
+        Dim xml = IO.File.ReadAllText(IO.Path.Combine(root, "stubs/UpdateSite/update.xml"))
         Dim requests As New Concurrent.ConcurrentQueue(Of String)
-        Dim major = 1
-        Dim listener As New Net.HttpListener()
-        listener.Prefixes.Add("http://127.0.0.1:8093/")
-        listener.Start()
-        Dim server As New Threading.Thread(
-            Sub()
-                While listener.IsListening
-                    Try
-                        Dim ctx = listener.GetContext()
-                        requests.Enqueue(ctx.Request.Url.AbsolutePath)
-                        Dim body = If(ctx.Request.Url.AbsolutePath = "/update.xml",
-                            Text.Encoding.UTF8.GetBytes("<PlusSoftware><Snapshot><Version><Major>" & major & "</Major><Minor>0</Minor><Build>0</Build><Revision>0</Revision><File>http://127.0.0.1:8093/SnapshotSetup.exe</File></Version></Snapshot></PlusSoftware>"),
-                            IO.File.ReadAllBytes(IO.Path.Combine(root, "stubs/LicensingService/bin/StandInHost.exe")))
-                        ctx.Response.OutputStream.Write(body, 0, body.Length)
-                        ctx.Response.Close()
-                    Catch
-                    End Try
-                End While
-            End Sub) With {.IsBackground = True}
-        server.Start()
+        Dim server = Process.Start(New ProcessStartInfo("python3", "-m http.server 8093 --bind 127.0.0.1 --directory " & site) With {.UseShellExecute = False, .RedirectStandardError = True})
+        AddHandler server.ErrorDataReceived, Sub(s, e) requests.Enqueue(e.Data & "")
+        server.BeginErrorReadLine()
         ' Mono reads a user-scoped setting from the user's own settings file only (not from
         ' FendeVik.exe.config), so the update address is put there, as the user's saved setting.
         Dim exe = IO.Path.Combine(root, "003_FendeVik/src/bin/Debug/net48/FendeVik.exe")
@@ -151,33 +139,31 @@ Public Class StartTests
         IO.Directory.CreateDirectory(userConfig)
         IO.File.WriteAllText(IO.Path.Combine(userConfig, "user.config"), "<configuration><userSettings><FendeVik.Settings><setting name=""FendeVik_UpdateURL"" serializeAs=""String""><value>http://127.0.0.1:8093/update.xml</value></setting></FendeVik.Settings></userSettings></configuration>")
         Try
-            For Each version In {1, 99}
-                major = version
+            For Each newer In {False, True}
+                IO.File.WriteAllText(IO.Path.Combine(site, "update.xml"), If(newer, xml, xml.Replace("<Minor>1</Minor>", "<Minor>0</Minor>")))
+                While requests.TryDequeue(Nothing)
+                End While
                 Dim program = Process.Start(New ProcessStartInfo("mono", "003_FendeVik/src/bin/Debug/net48/FendeVik.exe") With {.WorkingDirectory = root, .UseShellExecute = False})
                 Try
-                    While requests.TryDequeue(Nothing)
-                    End While
                     For i = 1 To 60
-                        If requests.Contains("/update.xml") Then Exit For
+                        If requests.Any(Function(r) r.Contains("GET /update.xml")) Then Exit For
                         Threading.Thread.Sleep(250)
                     Next
                     Dim notice = WaitForWindow("There is a new version", 8)
-                    Assert.AreEqual(version > 1, notice <> "", "update notice for version " & version)
-                    If notice <> "" Then
+                    Assert.AreEqual(newer, notice <> "", "update notice")
+                    If newer Then
                         XDo("mousemove --window " & WaitForWindow("^&Update$", 10) & " 10 10 click 1")
                         XDo("mousemove --window " & WaitForWindow("^Yes$", 10) & " 10 10 click 1")
-                        For i = 1 To 100
-                            If requests.Contains("/SnapshotSetup.exe") Then Exit For
-                            Threading.Thread.Sleep(200)
-                        Next
-                        Assert.That(requests, Does.Contain("/SnapshotSetup.exe"))
+                        Assert.AreNotEqual("", WaitForWindow("^Snapshot Setup$", 30), "the downloaded setup is started")
+                        XDo("mousemove --window " & WaitForWindow("^OK$", 10) & " 10 10 click 1")
                     End If
                 Finally
                     If Not program.HasExited Then program.Kill()
                 End Try
             Next
         Finally
-            listener.Stop()
+            server.Kill()
+            IO.Directory.Delete(site, True)
         End Try
     End Sub
 

@@ -167,6 +167,7 @@ Public Class frmLogin
             Dim xdoc As New XmlDocument()
             xdoc.XmlResolver = Nothing
             xdoc.Load(dataStream)
+            response.Close()
             Dim xmlnode As XmlNodeList = xdoc.SelectNodes("//PlusSoftware/Snapshot/Version")
             'Now go through each node of Version
             For Each node As XmlNode In xmlnode
