@@ -151,6 +151,7 @@ Public Class StartTests
                     Next
                     Dim notice = WaitForWindow("There is a new version", 8)
                     Assert.AreEqual(newer, notice <> "", "update notice")
+                    Assert.AreNotEqual("", WaitForWindow("^v" & GetType(frmMain).Assembly.GetName().Version.ToString(3) & "$", 1), "the plain version")
                     If newer Then
                         XDo("mousemove --window " & WaitForWindow("^&Update$", 10) & " 10 10 click 1")
                         XDo("mousemove --window " & WaitForWindow("^Yes$", 10) & " 10 10 click 1")
