@@ -16,12 +16,14 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' With settings naming a database that doesn't exist, the start opens frmDBSettings, which
-    ''' creates it and saves the settings; then only a successful login lets frmMain start.
+    ''' With settings naming a database that doesn't exist, the start says why it can't connect and
+    ''' opens frmDBSettings, which creates it and saves the settings; then only a successful login
+    ''' lets frmMain start.
     ''' </summary>
     <Test>
     Public Sub StartCreatesTheDatabaseThenLogsIn()
         SetSetting("SQLDatabase", "StartNew")
+        Ui.AnswerMessage()
         Ui.WhenShown(Of frmDBSettings)(
             Sub(f)
                 Assert.AreEqual("StartNew", f.cbeSQLDatabaseName.Text)
@@ -42,7 +44,8 @@ Public Class StartTests
         Dim e As New StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({}))
         Ui.Run(Sub() Start(e))
         Assert.IsFalse(e.Cancel, "a successful login goes on to frmMain")
-        Assert.That(Ui.Messages(0), Does.Contain("doesnt exist"))
+        Assert.That(Ui.Messages(0), Does.Contain("Unable to connect to the Snapshot database"))
+        Assert.That(Ui.Messages(1), Does.Contain("doesnt exist"))
         Database.Instance.LoadSettings()
         Assert.AreEqual("StartNew", Database.Instance.DatabaseName)
         Assert.AreEqual("SNAPSHOT", Database.Instance.GetSystemSetting("DBTYPENAME"))

@@ -22,7 +22,7 @@ Namespace My
             CommandLineParameters.CheckParameters()
             Dim oDatabase As Database = Database.Instance
             oDatabase.LoadSettings()
-            Do Until oDatabase.ConnectToDatabase(False)
+            Do Until oDatabase.ConnectToDatabase(True)
                 Using oDBSettings As New frmDBSettings
                     If oDBSettings.ShowDialog() = DialogResult.Cancel Then
                         e.Cancel = True
