@@ -153,9 +153,11 @@ Public Class StoredProcData
     Public ReadOnly Property VersionStringForSorting As String
         Get
             Dim ReturnString As String = VersionString
-            ' Evolution version strings are reshaped before use as a sort key. Other systems sort
-            ' on the raw text.
+            ' Evolution and Odoo version strings are reshaped before use as a sort key. Other
+            ' systems sort on the raw text.
             If oBusSysDatabase.BusinessSystemType = BusSysDatabase.BusinessSystems.Evolution Then
+                ReturnString = Common.EvoVersionStringFixForComparison(ReturnString)
+            ElseIf oBusSysDatabase.BusinessSystemType = BusSysDatabase.BusinessSystems.Odoo Then
                 ReturnString = Common.EvoVersionStringFixForComparison(ReturnString)
             End If
             Return ReturnString
