@@ -199,10 +199,9 @@ Public Class BusinessSystemTests
         End Using
     End Function
 
-    ' A stored procedure for PostgreSQL is not loaded (LoadPostgresStoredProc is empty).
     <TestCase(BusinessSystems.Evolution, "7.00.0.0", "SELECT Item, Amount FROM Sales", "AS SELECT Item, Amount FROM Sales", "EXEC pssSNAPSP{0}")>
     <TestCase(BusinessSystems.Ostendo, "2.0", "SELECT ITEM, AMOUNT FROM SALES", "RETURNS (ITEM VARCHAR(20), AMOUNT INTEGER) AS BEGIN FOR SELECT ITEM, AMOUNT FROM SALES INTO :ITEM, :AMOUNT DO SUSPEND; END", "SELECT * FROM pssSNAPSP{0}")>
-    <TestCase(BusinessSystems.Odoo, "16.0.0.0", "SELECT item, amount FROM sales", Nothing, Nothing)>
+    <TestCase(BusinessSystems.Odoo, "16.0.0.0", "SELECT item, amount FROM sales", "(INOUT i varchar DEFAULT NULL, INOUT a int DEFAULT NULL) LANGUAGE sql AS $$ SELECT item, amount FROM sales $$", "CALL pssSNAPSP{0}()")>
     Public Sub ViewAndStoredProcAreAddedToTheBusinessDatabase(kind As BusinessSystems, minVersion As String, viewSql As String, procSql As String, runProc As String)
         SetUp(kind)
         Dim db = Database.Instance
@@ -212,25 +211,21 @@ Public Class BusinessSystemTests
         Dim v As New View With {.Name = name, .Product = kind, .IsCustom = True}
         v.AddViewData(New ViewData With {.MinVersion = pv, .SQL = viewSql})
         v.SaveToDB()
-        If procSql IsNot Nothing Then
-            Dim p As New StoredProc With {.Name = name, .Product = kind, .IsCustom = True}
-            p.AddStoredProcData(New StoredProcData With {.MinVersion = pv, .SQL = procSql})
-            p.SaveToDB()
-        End If
+        Dim p As New StoredProc With {.Name = name, .Product = kind, .IsCustom = True}
+        p.AddStoredProcData(New StoredProcData With {.MinVersion = pv, .SQL = procSql})
+        p.SaveToDB()
         Using main = OpenMain()
             Pick(main.gridviewViews, name)
             Ui.AnswerMessage()
             Ui.Run(Sub() main.BarButtonItem11.PerformClick())
             StringAssert.Contains("View 'pssSNAP" & name & "' has now been added", Ui.Messages(0))
-            If procSql IsNot Nothing Then
-                Pick(main.gvStoredProcs, name)
-                Ui.AnswerMessage()
-                Ui.Run(Sub() main.bbiStoredProcAddToDB.PerformClick())
-                StringAssert.Contains("'pssSNAPSP" & name & "' has now been added", Ui.Messages(0))
-            End If
+            Pick(main.gvStoredProcs, name)
+            Ui.AnswerMessage()
+            Ui.Run(Sub() main.bbiStoredProcAddToDB.PerformClick())
+            StringAssert.Contains("'pssSNAPSP" & name & "' has now been added", Ui.Messages(0))
         End Using
         Assert.AreEqual(3, Query(BusConnection(), "SELECT * FROM pssSNAP" & name).Rows(0)(1))
-        If procSql IsNot Nothing Then Assert.AreEqual(3, Query(BusConnection(), String.Format(runProc, name)).Rows(0)(1))
+        Assert.AreEqual(3, Query(BusConnection(), String.Format(runProc, name)).Rows(0)(1))
     End Sub
 
     <Test>

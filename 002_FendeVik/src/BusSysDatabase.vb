@@ -1013,6 +1013,52 @@ Public Class BusSysDatabase
     End Sub
 
     Public Sub LoadPostgresStoredProc(ByVal Name As String, ByVal SQL As String, Optional verbose As Boolean = True)
+
+        Dim sSQL As String = ""
+        Dim oCommand As New NpgsqlCommand()
+        Dim oConnection As New NpgsqlConnection()
+        Dim sTemp As String
+        Try
+            oConnection.ConnectionString = Me.ConnectionString
+            oConnection.Open()
+
+            oCommand.CommandType = CommandType.Text
+            oCommand.Parameters.Clear()
+            oCommand.Connection = oConnection
+
+            ' Looked up by the lowered name, as LoadPostgresView does. Dropped first, since CREATE OR
+            ' REPLACE cannot change a procedure's parameters.
+            oCommand.CommandText = "select count(*) from information_schema.routines where routine_schema='public' and routine_type='PROCEDURE' and routine_name=@Name"
+            oCommand.Parameters.AddWithValue("Name", Name.ToLower)
+            sTemp = oCommand.ExecuteScalar.ToString()
+            If sTemp = "1" Then
+                oCommand.Parameters.Clear()
+                oCommand.CommandText = "DROP PROCEDURE " & Trim(Name)
+                oCommand.ExecuteNonQuery()
+            End If
+
+            oCommand.Parameters.Clear()
+            sSQL = "CREATE PROCEDURE " & Trim(Name) & " "
+            sSQL = sSQL & SQL
+            oCommand.CommandText = sSQL
+            oCommand.ExecuteNonQuery()
+
+            If verbose = True Then
+                PopupInfo("Stored procedure '" & Trim(Name) & "' has now been added/updated on the business system database.", "Stored procedure updated")
+            Else
+                Logger.info("Stored procedure '" & Trim(Name) & "' has now been added/updated on the business system database.")
+            End If
+        Catch ex As Exception
+            If verbose = True Then
+                PopupError("Unable to create stored procedure in the database. " & ex.Message.ToString(), "Error updating stored procedure")
+            Else
+                Logger.errorlog("Unable to create stored procedure in the database. " & ex.Message.ToString())
+            End If
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
+        End Try
     End Sub
 
     Private _ProductVersion As String = Nothing
