@@ -143,11 +143,27 @@ Public Class BusinessSystemTests
             Assert.IsTrue(restarted)
         End Using
         Restart()
-        If kind = BusinessSystems.Ostendo Then Bus.CheckFirebirdLogin()
-        Dim problem = ""
-        Bus.GetProductVersion(False, problem)
-        Assert.AreEqual("", problem)
+        Assert.AreEqual("", StartSteps())
     End Sub
+
+    ''' <summary>The start's Firebird check and version read, in the order frmMain_Load makes them (read from its
+    ''' code, since the tests start behind its licence check); returns the version read's problem.</summary>
+    Private Function StartSteps() As String
+        Dim load = GetType(frmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim il = load.GetMethodBody().GetILAsByteArray()
+        Dim problem = ""
+        For i = 0 To il.Length - 5
+            Dim called As Reflection.MethodBase = Nothing
+            Try
+                If il(i) = &H6F Then called = load.Module.ResolveMethod(BitConverter.ToInt32(il, i + 1))
+            Catch ex As ArgumentException
+            End Try
+            If called Is Nothing OrElse called.DeclaringType IsNot GetType(BusSysDatabase) Then Continue For
+            If called.Name = "CheckFirebirdLogin" AndAlso Bus.DatabaseType = DatabaseTypes.Firebird Then Bus.CheckFirebirdLogin()
+            If called.Name = "GetProductVersion" Then Bus.GetProductVersion(False, problem)
+        Next
+        Return problem
+    End Function
 
     <TestCase(BusinessSystems.Vision, "Sybiz Vision", "140")>
     <TestCase(BusinessSystems.Evolution, "Sage Pastel Evolution", "7.20.0.5")>

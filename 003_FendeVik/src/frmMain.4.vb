@@ -131,6 +131,11 @@ Partial Public Class frmMain
             LoadBusinessSystemDBSettings()
         End If
 
+        'Check Firebird Settings
+        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Firebird Then
+            oBusSysDatabase.CheckFirebirdLogin()
+        End If
+
         'update the database if last product version in the app cache is different
         Dim LastProductVersionCache As String = oDatabase.GetSystemSetting("LASTPRODUCTVERSION")
         ' The cached product version and name are compared with the live business system. Either
@@ -146,11 +151,6 @@ Partial Public Class frmMain
 
         If oDatabase.GetSystemSetting("FORCEUPDATENEXTSTARTUP") = "1" Then
             UpdateDatabase()
-        End If
-
-        'Check Firebird Settings
-        If oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Firebird Then
-            oBusSysDatabase.CheckFirebirdLogin()
         End If
 
         ' Any exception while loading lists or setting up the ribbon is logged and ends in
