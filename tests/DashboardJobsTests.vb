@@ -48,10 +48,11 @@ Public Class DashboardJobsTests
     End Function
 
     ''' <summary>A user logged in through frmLogin with only the rights the database gives it.</summary>
-    Private Shared Function User(admin As Boolean) As Integer
+    Private Shared Function User(admin As Boolean, Optional migrator As Boolean = True) As Integer
         n += 1
         Dim name = "dash" & n & Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim id = AddUser(name, admin)
+        If Not migrator Then db.SQLExecuteNonQuery("UPDATE Users SET isDashMigrator=0 WHERE username=@u", {db.Parameter("u", name)})
         For Each p In GetType(ReportingApp).GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.PropertyType Is GetType(Boolean))
             p.SetValue(ReportingApp.Instance, False)
         Next
@@ -295,9 +296,11 @@ Public Class DashboardJobsTests
                 CType(f.DashboardDesigner1.Dashboard.DataSources(0), DashboardSqlDataSource).Queries.Add(New CustomSqlQuery("Sales", "SELECT Region FROM Sales"))
                 f.DashboardDesigner1.RefreshPreview()
                 f.DashboardDesigner1.AddGridItem()
-                f.FileSaveBarItem1.PerformClick()
+                Ui.ClickOnScreen(f.FileSaveBarItem1)
+                Assert.IsNotNull(Ui.OnScreen(f.FileOpenBarItem1), "a partner opens dashboards")
+                Assert.AreEqual(1, f.RibbonControl.Controls.Find("tabDataSourceRibbonPage1", True).Length, "a partner's Data Source tab")
                 SaveFileAs(file)
-                f.FileSaveAsBarItem1.PerformClick()
+                Ui.ClickOnScreen(f.FileSaveAsBarItem1)
                 f.Close()
             End Sub)
             Ui.WhenShown(Of frmDashboardSave)(Sub(f)
@@ -323,8 +326,7 @@ Public Class DashboardJobsTests
 
     <Test>
     Public Sub CustomDashboardPropertiesAndLayoutEdited()
-        Dim userId = User(True)
-        FendeVik.Licensing.License.Instance.SnapshotPartner = True
+        Dim userId = User(True, migrator:=False)
         Dim d = NewDashboard("Edit " & n, True, userId)
         Using main = OpenMain()
             Pick(main.gridviewCustomDashboards, d.ID)
@@ -336,7 +338,9 @@ Public Class DashboardJobsTests
             End Sub)
             Ui.WhenShown(Of frmDashboardDesigner)(Sub(g)
                 g.DashboardDesigner1.Dashboard.Title.Text = "Retitled " & d.ID
-                g.FileSaveBarItem1.PerformClick()
+                Ui.ClickOnScreen(g.FileSaveBarItem1)
+                Assert.IsNull(If(Ui.OnScreen(g.FileSaveAsBarItem1), If(Ui.OnScreen(g.FileOpenBarItem1), Ui.OnScreen(g.FileNewBarItem1))), "no Save As, Open or New for a non-partner")
+                Assert.IsEmpty(g.RibbonControl.Controls.Find("tabDataSourceRibbonPage1", True), "no Data Source tab for a non-partner")
                 g.Close()
             End Sub)
             Ui.Run(Sub() main.bbiEditCustomDashboard.PerformClick())

@@ -290,10 +290,7 @@ Public Class RemainingJobsTests
             WaitFor(Function() False, 0.3)
             Dim clicks = 0
             AddHandler main.bbiRefreshDashboards.ItemClick, Sub() clicks += 1
-            Dim button = CType(Field(main.bbiRefreshDashboards, "Views"), List(Of Control)).Single(Function(c) Not c.IsDisposed)
-            Dim at = button.PointToScreen(New Point(button.Width \ 2, button.Height \ 2))
-            Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1").WaitForExit()
-            WaitFor(Function() clicks > 0)
+            Ui.ClickOnScreen(main.bbiRefreshDashboards)
             Assert.AreEqual(1, clicks)
         End Using
     End Sub

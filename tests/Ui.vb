@@ -88,4 +88,31 @@ Public Module Ui
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
     End Function
 
+    ''' <summary>The control that shows the bar item on screen, or Nothing while it shows nowhere.</summary>
+    Public Function OnScreen(item As DevExpress.XtraBars.BarItem) As Control
+        Return CType(Field(item, "Views"), List(Of Control)).FirstOrDefault(Function(c) Not c.IsDisposed AndAlso c.Visible)
+    End Function
+
+    ''' <summary>Clicks the bar item's button with the mouse, as a user does, once the ribbon shows it; returns when its click was handled.</summary>
+    Public Sub ClickOnScreen(item As DevExpress.XtraBars.BarItem)
+        Dim until = Now.AddSeconds(20)
+        While OnScreen(item) Is Nothing AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Dim button = OnScreen(item)
+        Assert.IsNotNull(button, item.Name & " on screen")
+        Dim clicked = False
+        Dim handler As DevExpress.XtraBars.ItemClickEventHandler = Sub() clicked = True
+        AddHandler item.ItemClick, handler
+        Dim at = button.PointToScreen(New Point(button.Width \ 2, button.Height \ 2))
+        Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1").WaitForExit()
+        While Not clicked AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        RemoveHandler item.ItemClick, handler
+        Assert.IsTrue(clicked, item.Name & " clicked")
+    End Sub
+
 End Module

@@ -99,6 +99,7 @@ Partial Public Class frmDashboardDesigner
         Me.TextBoxEditorBarController1.BarItems.Add(Me.FloatingObjectSendToBackItem1)
         Me.TextBoxEditorBarController1.BarItems.Add(Me.FloatingObjectSendBehindTextItem1)
         Me.TextBoxEditorBarController1.Designer = Me.DashboardDesigner1
+        Me.RibbonControl.Pages.AddRange(New DevExpress.XtraBars.Ribbon.RibbonPage() {Me.HomeRibbonPage1, Me.DataSourceRibbonPage1, Me.ViewRibbonPage1})
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1261, 580)

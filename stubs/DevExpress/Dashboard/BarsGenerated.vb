@@ -1,4 +1,5 @@
-' Stand-in for the generated ribbon item, page and group classes of DevExpress.DashboardWin.Bars: each only subclasses its base.
+' Stand-in for the generated ribbon item, page and group classes of DevExpress.DashboardWin.Bars: each subclasses its base; the pages and groups
+' the designer's ribbon shows give their plain caption.
 Namespace DevExpress.DashboardWin.Bars
 
     ' Subclasses of BarButtonItem.
@@ -367,9 +368,21 @@ Namespace DevExpress.DashboardWin.Bars
     ' Subclasses of RibbonPage.
     Public Class DashboardItemDesignRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class
     Public Class DataRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class
-    Public Class DataSourceRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class
-    Public Class HomeRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class
-    Public Class ViewRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage : End Class
+    Public Class DataSourceRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage
+        Public Sub New()
+            MyBase.New("Data Source")
+        End Sub
+    End Class
+    Public Class HomeRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage
+        Public Sub New()
+            MyBase.New("Home")
+        End Sub
+    End Class
+    Public Class ViewRibbonPage : Inherits DevExpress.XtraBars.Ribbon.RibbonPage
+        Public Sub New()
+            MyBase.New("View")
+        End Sub
+    End Class
 
     ' Subclasses of RibbonPageCategory.
     Public Class BoundImageToolsRibbonPageCategory : Inherits DevExpress.XtraBars.Ribbon.RibbonPageCategory : End Class
@@ -399,11 +412,23 @@ Namespace DevExpress.DashboardWin.Bars
     Public Class ColoringOptionsRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class CommonItemDesignRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class ContentArrangementRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
-    Public Class DashboardDesignRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class DashboardDesignRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup
+        Public Sub New()
+            MyBase.New("Design")
+        End Sub
+    End Class
     Public Class DataSourceFilteringRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
-    Public Class DataSourceRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class DataSourceRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup
+        Public Sub New()
+            MyBase.New("Data Source")
+        End Sub
+    End Class
     Public Class ExtractSourceRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
-    Public Class FileRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class FileRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup
+        Public Sub New()
+            MyBase.New("File")
+        End Sub
+    End Class
     Public Class FilterElementItemOptionsRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class FilterElementTypeRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class FilteringRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
@@ -418,7 +443,11 @@ Namespace DevExpress.DashboardWin.Bars
     Public Class ImageAlignmentRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class ImageOpenRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class ImageSizeModeRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
-    Public Class InsertRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
+    Public Class InsertRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup
+        Public Sub New()
+            MyBase.New("Insert")
+        End Sub
+    End Class
     Public Class InteractivitySettingsRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class ItemOperationRibbonPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class
     Public Class MapLegendPositionPageGroup : Inherits DevExpress.XtraBars.Ribbon.RibbonPageGroup : End Class

@@ -203,10 +203,17 @@ Namespace DevExpress.DashboardWin
                 Case "EditQueryBarItem", "EditDataSourceBarItem", "EditSqlConnectionBarItem"
                     EditDataSource(TryCast(_sources.SelectedItem, SourceEntry)?.Source)
                 Case "InsertGridBarItem" : AddGridItem()
-                Case "EditTitleBarItem" : _title.Focus()
-                Case "ReloadDataBarItem", "UpdateDataSourceBarItem" : RefreshPreview()
+                Case "DashboardTitleBarItem" : _title.Focus()
+                Case "UpdateDataBarItem" : RefreshPreview()
             End Select
         End Sub
+
+        ''' <summary>The plain caption of each bar item kind that Execute runs.</summary>
+        Friend Shared ReadOnly Captions As New Dictionary(Of String, String) From {
+            {"FileNewBarItem", "New"}, {"FileOpenBarItem", "Open"}, {"FileSaveBarItem", "Save"}, {"FileSaveAsBarItem", "Save As"},
+            {"NewDataSourceBarItem", "New Data Source"}, {"AddQueryBarItem", "Add Query"}, {"EditQueryBarItem", "Edit Query"},
+            {"EditSqlConnectionBarItem", "Edit Data Source"}, {"InsertGridBarItem", "Grid"}, {"DashboardTitleBarItem", "Edit Title"},
+            {"UpdateDataBarItem", "Reload"}}
 
 #End Region
 
@@ -275,7 +282,11 @@ Namespace DevExpress.DashboardWin.Bars
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
+        ''' <summary>Runs the item's command on click; an item the designer can't run is hidden, one without a caption gets its plain one.</summary>
         Friend Sub Hook(item As BarItem)
+            Dim caption As String = Nothing
+            item.Unsupported = Not DashboardDesigner.Captions.TryGetValue(item.GetType().Name, caption)
+            If item.Caption = "" Then item.Caption = caption
             AddHandler item.ItemClick, Sub(s, e) If _control IsNot Nothing Then _control.Execute(item)
         End Sub
 

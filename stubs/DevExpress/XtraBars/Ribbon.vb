@@ -436,7 +436,7 @@ Namespace DevExpress.XtraBars.Ribbon
             Next
             If current IsNot Nothing Then
                 For Each g In current.Groups
-                    If g.Visible Then _body.Controls.Add(MakeGroup(g))
+                    If g.Visible AndAlso g.ItemLinks.Any(Function(l) l.Item IsNot Nothing AndAlso Not l.Item.Unsupported) Then _body.Controls.Add(MakeGroup(g))
                 Next
             End If
             ResumeLayout()
