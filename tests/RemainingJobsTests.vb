@@ -239,14 +239,6 @@ Public Class RemainingJobsTests
         End Using
     End Sub
 
-    Private Sub WaitFor(done As Func(Of Boolean), Optional seconds As Double = 20)
-        Dim until = Now.AddSeconds(seconds)
-        While Not done() AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-    End Sub
-
     <Test>
     Public Sub SkinGalleryChangesTheFormsColours()
         AddUser("sky")

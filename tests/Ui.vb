@@ -88,6 +88,15 @@ Public Module Ui
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
     End Function
 
+    ''' <summary>Lets the program handle its messages until done holds or the seconds have passed.</summary>
+    Public Sub WaitFor(done As Func(Of Boolean), Optional seconds As Double = 20)
+        Dim until = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
     ''' <summary>The control that shows the bar item on screen, or Nothing while it shows nowhere.</summary>
     Public Function OnScreen(item As DevExpress.XtraBars.BarItem) As Control
         Return CType(Field(item, "Views"), List(Of Control)).FirstOrDefault(Function(c) Not c.IsDisposed AndAlso c.Visible)
@@ -95,11 +104,7 @@ Public Module Ui
 
     ''' <summary>Clicks the bar item's button with the mouse, as a user does, once the ribbon shows it; returns when its click was handled.</summary>
     Public Sub ClickOnScreen(item As DevExpress.XtraBars.BarItem)
-        Dim until = Now.AddSeconds(20)
-        While OnScreen(item) Is Nothing AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        WaitFor(Function() OnScreen(item) IsNot Nothing)
         Dim button = OnScreen(item)
         Assert.IsNotNull(button, item.Name & " on screen")
         Dim clicked = False
@@ -107,10 +112,7 @@ Public Module Ui
         AddHandler item.ItemClick, handler
         Dim at = button.PointToScreen(New Point(button.Width \ 2, button.Height \ 2))
         Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " click 1").WaitForExit()
-        While Not clicked AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        WaitFor(Function() clicked)
         RemoveHandler item.ItemClick, handler
         Assert.IsTrue(clicked, item.Name & " clicked")
     End Sub
