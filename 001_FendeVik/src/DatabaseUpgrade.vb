@@ -74,7 +74,7 @@ Public Module DatabaseUpgrade
     info("Creating new snapshot database: " & DBName)
 
     Try
-      Dim con As SqlClient.SqlConnection = New SqlConnection(conString)
+      Using con As SqlClient.SqlConnection = New SqlConnection(conString)
       con.Open()
 
       'Create the new database
@@ -114,6 +114,7 @@ Public Module DatabaseUpgrade
       End Try
 
       Return True
+      End Using
     Catch ex As Exception
       'do an error here
       Common.PopupError("Error while creating database '" & DBName & "'." & Chr(13) & Chr(10) & ex.Message, "Error creating database")
@@ -824,7 +825,7 @@ Public Module DatabaseUpgrade
                        vbTab & "isadmin bit NOT NULL" & vbCrLf &
                        vbTab & ")  ON [PRIMARY]" & vbCrLf &
                        "END" & vbCrLf & vbCrLf &
-                       "IF not (EXISTS (SELECT * " & vbCrLf &
+                       "IF (EXISTS (SELECT * " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "FROM INFORMATION_SCHEMA.TABLES " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "WHERE TABLE_SCHEMA = 'dbo' " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "AND  TABLE_NAME = 'Roles'))" & vbCrLf &
@@ -832,7 +833,7 @@ Public Module DatabaseUpgrade
                        "ALTER TABLE dbo.Roles ADD CONSTRAINT" & vbCrLf &
                        vbTab & "DF_Roles_isadmin DEFAULT 0 FOR isadmin" & vbCrLf &
                        "END" & vbCrLf & vbCrLf &
-                       "IF not (EXISTS (SELECT * " & vbCrLf &
+                       "IF (EXISTS (SELECT * " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "FROM INFORMATION_SCHEMA.TABLES " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "WHERE TABLE_SCHEMA = 'dbo' " & vbCrLf &
                        vbTab & vbTab & vbTab & vbTab & vbTab & "AND  TABLE_NAME = 'Roles'))" & vbCrLf &
