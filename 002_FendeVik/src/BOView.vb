@@ -368,6 +368,7 @@ Public Class View
     Dim sSQL As String = ""
     sSQL &= " INSERT INTO Views ("
     sSQL &= "   ViewName,"
+    sSQL &= "   SQL,"
     sSQL &= "   ProductID,"
     sSQL &= "   IsCommon,"
     sSQL &= "   isCustom,"
@@ -376,6 +377,7 @@ Public Class View
     sSQL &= "   Migrate"
     sSQL &= " ) VALUES ("
     sSQL &= "   @Name,"
+    sSQL &= "   @SQL,"
     sSQL &= "   @Product,"
     sSQL &= "   @IsCommon,"
     sSQL &= "   @IsCustom,"
@@ -386,6 +388,7 @@ Public Class View
     ' into each child's FKViewID.
     sSQL &= " ) SELECT @@IDENTITY"
     Me._ID = oDatabase.SQLExecuteScalar(sSQL, oDatabase.Parameter("Name", _Name), _
+                                        oDatabase.Parameter("SQL", Encryption.Encrypt_Data(_ViewSQL)), _
                                         oDatabase.Parameter("Product", _Product), _
                                         oDatabase.Parameter("IsCommon", _isCommon), _
                                         oDatabase.Parameter("IsCustom", _isCustom), _
@@ -424,7 +427,15 @@ Public Class View
         .IsCustom = Me.IsCustom
       End If
       .Product = Me.Product
-      .ViewData = Me.ViewData
+      ._ViewSQL = Me._ViewSQL
+      .ViewData = New BindingList(Of ViewData)
+      For Each oSource As ViewData In Me.ViewData
+        Dim oCopy As New ViewData
+        oCopy.SQL = oSource.SQL
+        oCopy.ProductVersionID = oSource.ProductVersionID
+        oCopy.VersionString = oSource.VersionString
+        .ViewData.Add(oCopy)
+      Next
       For Each oViewData As ViewData In .ViewData
         ' An ID of 0 makes each child's SaveToDB insert a new row rather than update the source
         ' row. The insert links it to the copy's new ViewID.
