@@ -434,13 +434,15 @@ Public Class BusSysDatabase
 
 
     ''' <summary>
-    ''' Exceptions are caught and discarded here. A caller that needs confirmation has to read the
-    ''' settings back.
+    ''' Exceptions are caught and shown in a message box, and the previous settings row is kept.
     ''' </summary>
     Public Sub SaveSettings(Optional ByVal LocalOnly As Boolean = False)
+        Dim oTransaction As SqlTransaction = Nothing
         Try
             Dim oCommand As SqlCommand = New SqlCommand()
             oCommand.Connection = oDatabase.DatabaseConnection
+            oTransaction = oCommand.Connection.BeginTransaction()
+            oCommand.Transaction = oTransaction
             oCommand.CommandType = CommandType.Text
 
             ' FBUsername and FBPassword are written as empty strings because their getters always
@@ -477,9 +479,12 @@ Public Class BusSysDatabase
             oCommand.Parameters.AddWithValue("PostgresPassword", Encryption.Encrypt_Settings(_PostgresDatabasePassword))
 
             oCommand.ExecuteNonQuery()
+            oTransaction.Commit()
             oCommand.Dispose()
 
         Catch ex As Exception
+            If oTransaction IsNot Nothing Then oTransaction.Dispose()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -570,6 +575,7 @@ Public Class BusSysDatabase
             Dim oSelectCmd As FbCommand
             Dim oReader As FbDataReader
             Dim oConnection As New FbConnection(Me.ConnectionString)
+            Try
             oConnection.Open()
 
             sSQL = ""
@@ -605,6 +611,7 @@ Public Class BusSysDatabase
                 End Try
 
             End While
+            oReader.Close()
 
             oSelectCmd.Dispose()
             oSelectCmd = Nothing
@@ -639,13 +646,16 @@ Public Class BusSysDatabase
                 End Try
 
             End While
+            oReader.Close()
 
             oSelectCmd.Dispose()
             oSelectCmd = Nothing
 
+            Finally
             oConnection.Close()
             oConnection.Dispose()
             oConnection = Nothing
+            End Try
         End If
 
     End Sub
@@ -1113,9 +1123,9 @@ Public Class BusSysDatabase
     End Property
 
     Private Function GetEvolutionVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1132,13 +1142,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetVisionVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1155,13 +1169,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetVisipayVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1178,14 +1196,18 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
 
     Private Function GetABMVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1202,13 +1224,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetAccpacVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1225,13 +1251,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetExoVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1248,13 +1278,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetSAPB1Version(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New SqlCommand
+        Dim oConnection As New SqlConnection
         Try
-            Dim oCommand As New SqlCommand
-            Dim oConnection As New SqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1271,13 +1305,17 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
     Private Function GetOstendoVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim ovCommand As New FbCommand
+        Dim ovConnection As New FbConnection
         Try
-            Dim ovCommand As New FbCommand
-            Dim ovConnection As New FbConnection
 
             ovConnection.ConnectionString = Me.ConnectionString
             ovConnection.Open()
@@ -1297,6 +1335,10 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            ovCommand.Dispose()
+            ovConnection.Close()
+            ovConnection.Dispose()
         End Try
     End Function
 
@@ -1341,9 +1383,9 @@ Public Class BusSysDatabase
     End Function
 
     Private Function GetOdooVersion(Optional ByVal VerboseErrors As Boolean = True, Optional ByRef problem As String = "") As String
+        Dim oCommand As New NpgsqlCommand
+        Dim oConnection As New NpgsqlConnection
         Try
-            Dim oCommand As New NpgsqlCommand
-            Dim oConnection As New NpgsqlConnection
 
             oConnection.ConnectionString = Me.ConnectionString
             oConnection.Open()
@@ -1360,6 +1402,10 @@ Public Class BusSysDatabase
                 MsgBox(problem)
             End If
             Return ""
+        Finally
+            oCommand.Dispose()
+            oConnection.Close()
+            oConnection.Dispose()
         End Try
     End Function
 
@@ -1515,11 +1561,12 @@ Public Class BusSysDatabase
             Dim reader As New BinaryReader(File.OpenRead(AppInfo.ExeLocationDirectoryOnly() & "\" & image))
             ' Read the image to byte array
             Dim imageByte As Byte() = reader.ReadBytes(reader.BaseStream.Length)
+            reader.Close()
 
             oCommand.Parameters.AddWithValue("@Icon", imageByte)
 
-            PopupInfo("The shortcut to Snapshot has now been set up on the Vision ribbon bar.", "Shortcut Added to Vision")
             oCommand.ExecuteNonQuery()
+            PopupInfo("The shortcut to Snapshot has now been set up on the Vision ribbon bar.", "Shortcut Added to Vision")
 
             oConnection.Close()
             oConnection.Dispose()
