@@ -9,7 +9,7 @@ Public Class Customer
     Dim oCustomers As Customers = Customers.Instance
 
     Private _ID As Integer = -1
-    Private _Name As String
+    Private _Name As String = ""
     Private _EmailAddress As String
     Private _ExpiryDate As Date
     Private _isActive As Boolean
