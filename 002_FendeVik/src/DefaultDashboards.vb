@@ -112,8 +112,10 @@ Public Class DefaultDashboards
 
             Dim SQL As String 'Only one default per user
             SQL = "DELETE FROM DefaultDashboard WHERE UserId_Fk=@UserID"
-            oDatabase.SQLExecuteNonQuery(SQL, oDatabase.Parameter("UserID", oReportingApp.UserID))
+            oDatabase.SQLExecuteNonQuery(CType(Nothing, SqlTransaction), SQL, oDatabase.Parameter("UserID", oReportingApp.UserID))
         Catch ex As Exception
+            _DefaultList = Nothing
+            Throw
         End Try
     End Sub
 
