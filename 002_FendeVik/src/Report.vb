@@ -54,8 +54,8 @@ Public Class Report
             Return ms
         End Get
         Set(ByVal value As System.IO.MemoryStream)
-            ' Keeps the array returned by GetBuffer, without copying it.
-            _Layout = value.GetBuffer
+            ' Keeps a copy of the stream's contents up to its length.
+            _Layout = value.ToArray
         End Set
     End Property
     Public ReadOnly Property LayoutXML() As String
