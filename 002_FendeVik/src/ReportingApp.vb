@@ -224,6 +224,7 @@ Public Class ReportingApp
         oCMDUser.CommandText = "SELECT * FROM Users WHERE id=@UserID"
         oCMDUser.Parameters.AddWithValue("UserID", UserID)
         Dim oDR As SqlClient.SqlDataReader = oCMDUser.ExecuteReader
+        Try
         If oDR.HasRows Then
             While oDR.Read
                 _IsAdminLogin = oDR.GetBoolean(3)
@@ -232,8 +233,10 @@ Public Class ReportingApp
                 _UserID = oDR.GetInt32(0)
             End While
         End If
-        oDR.Close()
-        oCMDUser.Dispose()
+        Finally
+            oDR.Close()
+            oCMDUser.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
