@@ -353,6 +353,7 @@ Public Class StoredProc
 
         SQLString &= " INSERT INTO StoredProcs ("
         SQLString &= "   StoredProcName,"
+        SQLString &= "   SQL,"
         SQLString &= "   ProductID,"
         SQLString &= "   IsCommon,"
         SQLString &= "   isCustom,"
@@ -363,6 +364,7 @@ Public Class StoredProc
 
         SQLString &= " ) VALUES ("
         SQLString &= "   @Name,"
+        SQLString &= "   @SQL,"
         SQLString &= "   @Product,"
         SQLString &= "   @IsCommon,"
         SQLString &= "   @IsCustom,"
@@ -376,6 +378,7 @@ Public Class StoredProc
 
         _ID = oDatabase.SQLExecuteScalar(SQLString, _
                                               {oDatabase.Parameter("Name", _Name), _
+                                               oDatabase.Parameter("SQL", Encryption.Encrypt_Data(_StoredProcSQL)), _
                                                oDatabase.Parameter("Product", _Product), _
                                                oDatabase.Parameter("IsCommon", _isCommon), _
                                                oDatabase.Parameter("IsCustom", _isCustom), _
@@ -414,10 +417,16 @@ Public Class StoredProc
         End If
 
         oStoredProc.Product = Product
+        oStoredProc._StoredProcSQL = _StoredProcSQL
 
-        ' The copy is given this instance's list, not a clone. Resetting IDs here, and setting
-        ' FKStoredProcID during its save, also changes the items seen through this object.
-        oStoredProc.StoredProcData = StoredProcData
+        oStoredProc.StoredProcData = New BindingList(Of StoredProcData)
+        For Each oSource As StoredProcData In StoredProcData
+            Dim oCopy As New StoredProcData
+            oCopy.SQL = oSource.SQL
+            oCopy.ProductVersionID = oSource.ProductVersionID
+            oCopy.VersionString = oSource.VersionString
+            oStoredProc.StoredProcData.Add(oCopy)
+        Next
         For Each oStoredProcData As StoredProcData In oStoredProc.StoredProcData
             oStoredProcData.ID = 0
         Next
