@@ -144,7 +144,12 @@ Public Class StoredProcData
     Public Sub GetVersionString()
         Try
             ' Any failure leaves the placeholder label instead of raising.
-            _VersionString = oDatabase.SQLExecuteScalar("SELECT VersionString FROM ProductVersions WHERE ProductVersionID=@Ver", oDatabase.Parameter("Ver", _ProductVersionID))
+            Dim Result As Object = oDatabase.SQLExecuteScalar("SELECT VersionString FROM ProductVersions WHERE ProductVersionID=@Ver", oDatabase.Parameter("Ver", _ProductVersionID))
+            If Result Is Nothing Then
+                _VersionString = "Unknown Version"
+            Else
+                _VersionString = Result
+            End If
         Catch ex As Exception
             _VersionString = "Unknown Version"
         End Try
@@ -223,11 +228,12 @@ Public Class StoredProcData
 
             ' If more than one row came back, the last one would win.
             For Each dr As DataRow In dt.Rows
-                _ID = StoredProcDataID
-                _FKStoredProcID = dr("FKStoredProcID")
                 ' Bodies are stored encrypted. They are decrypted here and encrypted again on
                 ' every save.
-                _StoredProcSQL = Encryption.Decrypt_Data(dr("SQL").ToString())
+                Dim DecryptedSQL As String = Encryption.Decrypt_Data(dr("SQL").ToString())
+                _ID = StoredProcDataID
+                _FKStoredProcID = dr("FKStoredProcID")
+                _StoredProcSQL = DecryptedSQL
                 _ProductVersionID = dr("FKProductVersionID")
                 _VersionString = dr("VersionString").ToString()
             Next
