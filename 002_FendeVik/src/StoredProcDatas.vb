@@ -36,7 +36,7 @@ Public Class StoredProcDatas
 
     Public Sub GetStoredProcData()
         ' Replaces the list. Callers holding the old list keep their own copy.
-        _StoredProcDataList = New List(Of StoredProcData)
+        Dim NewStoredProcDataList As New List(Of StoredProcData)
         ' Product filter goes through the parent StoredProcs row. Rows without a version are left
         ' out because each needs one for its label.
         Dim dt As DataTable = oDatabase.SQLExecuteDataTable("SELECT SPD.* FROM StoredProcData SPD INNER JOIN StoredProcs SP ON SP.StoredProcID=SPD.FKStoredProcID WHERE SP.ProductID=@ProductID AND SPD.FKProductVersionID IS NOT NULL", oDatabase.Parameter("ProductID", oBusSysDatabase.BusinessSystemType))
@@ -49,8 +49,9 @@ Public Class StoredProcDatas
             NewStoredProcData.ProductVersionID = dr("FKProductVersionID")
             ' Assumes every version ID here exists in ProductVersions.
             NewStoredProcData.VersionString = oProductVersions.GetProductVersionByID(NewStoredProcData.ProductVersionID).VersionString
-            _StoredProcDataList.Add(NewStoredProcData)
+            NewStoredProcDataList.Add(NewStoredProcData)
         Next
+        _StoredProcDataList = NewStoredProcDataList
     End Sub
 
     Public ReadOnly Property GetStoredProcDataByID(ByVal StoredProcDataID As Integer) As StoredProcData
