@@ -38,9 +38,9 @@ Public Class ViewDatas
    Public Sub GetViewData()
       Dim SQL As String = "select C.* FROM Customers C"
 
-      ' The cache is replaced before the query runs, so if loading throws, later lookups see an
-      ' empty or partial list instead of reloading.
-      _ViewDataList = New List(Of ViewData)()
+      ' Rows are built into a new list and the cache is swapped only after every row is built,
+      ' so a failed load keeps the previous list.
+      Dim NewViewDataList As New List(Of ViewData)()
 
 
       Dim DT As DataTable
@@ -75,8 +75,10 @@ Public Class ViewDatas
          End If
 
 
-         _ViewDataList.Add(oViewData)
+         NewViewDataList.Add(oViewData)
       Next
+
+      _ViewDataList = NewViewDataList
 
 
    End Sub
