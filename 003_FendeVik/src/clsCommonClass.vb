@@ -20,7 +20,7 @@ Public Class clsCommonClass
 
             _DBConnection = New SqlConnection
 
-            _DBConnection.ConnectionString = ""
+            _DBConnection.ConnectionString = DBConnectionString
 
             _DBConnection.Open()
 
@@ -103,9 +103,11 @@ Public Class clsCommonClass
     ''' throwing.
     ''' </summary>
     Public Shared Function sendEmail(ByVal SMTPServer As String, ByVal SMTPPort As String, ByVal RequireAuth As Boolean, ByVal SMTPUsername As String, ByVal SMTPPassword As String, ByVal ToEmail As String, ByVal FromEmail As String, ByVal FromName As String, ByVal BCCEmail As String, ByVal Subject As String, ByVal BodyText As String, Optional ByVal HtmlText As String = "", Optional ByVal EmailImage() As Byte = Nothing) As Boolean
+        Dim smtp As System.Net.Mail.SmtpClient = Nothing
+        Dim oMailMessage As System.Net.Mail.MailMessage = Nothing
         Try
-            Dim smtp As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient
-            Dim oMailMessage As New System.Net.Mail.MailMessage
+            smtp = New System.Net.Mail.SmtpClient
+            oMailMessage = New System.Net.Mail.MailMessage
 
             smtp.UseDefaultCredentials = False
 
@@ -164,6 +166,9 @@ Public Class clsCommonClass
         Catch ex As Exception
             MsgBox("Unable to send email." & vbCrLf & vbCrLf & ex.Message.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Error Sending Email")
             sendEmail = False
+        Finally
+            If oMailMessage IsNot Nothing Then oMailMessage.Dispose()
+            If smtp IsNot Nothing Then smtp.Dispose()
         End Try
     End Function
 End Class
