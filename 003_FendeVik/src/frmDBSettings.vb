@@ -83,11 +83,11 @@ Public Class frmDBSettings
 
     Private Function isValidReportingDatabase() As Boolean
         Try
-            Dim SQLConn As New SqlClient.SqlConnection(odatabase.BuildConnectionString(cbeSQLServerAddress.Text, cbeSQLDatabaseName.Text, rgSQLAuth.EditValue, txtSQLUsername.Text, txtSQLPassword.Text))
+            Using SQLConn As New SqlClient.SqlConnection(odatabase.BuildConnectionString(cbeSQLServerAddress.Text, cbeSQLDatabaseName.Text, rgSQLAuth.EditValue, txtSQLUsername.Text, txtSQLPassword.Text))
 
             SQLConn.Open()
 
-            Dim SQLCmd As New SqlClient.SqlCommand("SELECT value FROM System WHERE name='DBTYPENAME'", SQLConn)
+            Using SQLCmd As New SqlClient.SqlCommand("SELECT value FROM System WHERE name='DBTYPENAME'", SQLConn)
             ' ExecuteScalar gives Nothing when no DBTYPENAME row exists, so ToString throws and
             ' the catch reports the database as not valid.
             Dim DBTYPENAME As String = SQLCmd.ExecuteScalar().ToString()
@@ -100,6 +100,8 @@ Public Class frmDBSettings
                 Return True
 
             End If
+            End Using
+            End Using
 
             Return False
 
