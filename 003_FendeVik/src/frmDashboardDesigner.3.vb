@@ -228,6 +228,8 @@ Partial Public Class frmDashboardDesigner
             DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.Firebird
         ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Pervasive Then
             DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.PervasiveSql
+        ElseIf oBusSysDatabase.DatabaseType = BusSysDatabase.DatabaseTypes.Postgres Then
+            DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders = DashboardDesigner1.DataSourceWizardSettings.AvailableSqlDataProviders Or DashboardSqlDataProvider.Postgres
         End If
 
 
