@@ -58,7 +58,11 @@ Public Class frmDashboardViewer
 
         ' The interval is read again on every tick, so an edited value applies from the next
         ' cycle.
-        timerRefresh.Interval = CInt(txtRefreshTime.Text) * 60 * 1000
+        ' A value that cannot be read keeps the current interval.
+        Try
+            timerRefresh.Interval = CInt(txtRefreshTime.Text) * 60 * 1000
+        Catch ex As Exception
+        End Try
         timerRefresh.Enabled = True
 
     End Sub
