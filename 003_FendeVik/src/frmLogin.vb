@@ -121,6 +121,7 @@ Public Class frmLogin
             Catch ex As Exception
             End Try
         End If
+        splashForm.Dispose()
     End Sub
 #End Region
 
@@ -157,7 +158,7 @@ Public Class frmLogin
             Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(My.Settings.FendeVik_UpdateURL)
             request.Timeout = 10000
             'Get the response from this request via a web response
-            Dim response As System.Net.WebResponse = request.GetResponse()
+            Using response As System.Net.WebResponse = request.GetResponse()
             'Output this response as a stream, as we need to read through each part of the xml
             Dim dataStream As IO.Stream = response.GetResponseStream()
             Dim downloadLink As String = ""
@@ -188,10 +189,10 @@ Public Class frmLogin
             'If we have values from our xml, then continue to check for an update and if available, download it
             If numbers.Any() Then
                 'Get our most recent version listed on our xml.
-                Dim major As Integer = numbers.Where(Function(w) w.Item1 = "Major").First().Item2
-                Dim minor As Integer = numbers.Where(Function(w) w.Item1 = "Minor").First().Item2
-                Dim build As Integer = numbers.Where(Function(w) w.Item1 = "Build").First().Item2
-                Dim revision As Integer = numbers.Where(Function(w) w.Item1 = "Revision").First().Item2
+                Dim major As Integer = numbers.Where(Function(w) w.Item1 = "Major").Last().Item2
+                Dim minor As Integer = numbers.Where(Function(w) w.Item1 = "Minor").Last().Item2
+                Dim build As Integer = numbers.Where(Function(w) w.Item1 = "Build").Last().Item2
+                Dim revision As Integer = numbers.Where(Function(w) w.Item1 = "Revision").Last().Item2
                 'Now our long check to see if we have an update or not
                 If AppInfo.MajorVersion() < major Then
                     Return New Tuple(Of Boolean, String)(True, downloadLink)
@@ -209,6 +210,7 @@ Public Class frmLogin
                     End If
                 End If
             End If
+            End Using
         Catch ex As Exception
             Logger.errorlog(ex.Message.ToString, ex)
         End Try
