@@ -90,7 +90,7 @@ Public Class frmLoginAdd
         sqlCmd.Parameters.AddWithValue("isDashEditor", CheckEditDashEditor.Checked)
         sqlCmd.Parameters.AddWithValue("isDashDeletor", CheckEditDashDeletor.Checked)
         sqlCmd.Parameters.AddWithValue("isDashMigrator", CheckEditDashMigrator.Checked)
-        sqlCmd.Parameters.AddWithValue("roleid", txtRoleDD.EditValue)
+        sqlCmd.Parameters.AddWithValue("roleid", If(txtRoleDD.EditValue, CObj(0)))
 
         If _id > 0 Then
             sqlCmd.ExecuteNonQuery()
