@@ -154,8 +154,8 @@ Partial Public Class frmMain
         End If
 
         ' Any exception while loading lists or setting up the ribbon is logged and ends in
-        ' Application.Exit. Application.Exit does not leave this method, so the lines after this
-        ' Try block still run.
+        ' Application.Exit. The splash form is closed and this method is left, so the lines after
+        ' this Try block do not run.
         Try
             DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(SplashScreen1), True, True, False)
             DevExpress.XtraSplashScreen.SplashScreenManager.Default.SendCommand(SplashScreen1.SplashScreenCommand.UpdateLabel, "Loading Dashboards...")
@@ -242,7 +242,9 @@ Partial Public Class frmMain
         Catch ex As Exception
             Logger.errorlog("Error logging in.", ex)
             Common.PopupError("Error loading Snapshot. If this error continues to occur, please contact support.", "Error loading snapshot")
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
             System.Windows.Forms.Application.Exit()
+            Exit Sub
         End Try
 
         'see if they can edit custom dashboards
@@ -358,11 +360,12 @@ Partial Public Class frmMain
         SuspendLayout()
         If oReportingApp.AllowedToRunDashboard(DashboardID) Then
             Dim oDashboard As New Dashboard(DashboardID)
+            Dim ofrmParameters As frmDashboardParameters = Nothing
             Try
                 Dim dbdDashboard As New DevExpress.DashboardCommon.Dashboard
                 dbdDashboard.LoadFromXml(oDashboard.LayoutMS)
 
-                Dim ofrmParameters As New frmDashboardParameters()
+                ofrmParameters = New frmDashboardParameters()
 
                 ' 1-based row index given to each visible parameter on the parameters form.
                 Dim CustomParametersCounter As Integer = 0
@@ -481,6 +484,8 @@ Partial Public Class frmMain
                 ' Any failure while loading the layout or parameters is only shown as a message,
                 ' and the viewer is left unchanged.
                 Common.PopupError(ex.Message, "Error loading dashboard")
+            Finally
+                If ofrmParameters IsNot Nothing Then ofrmParameters.Dispose()
             End Try
 
         Else
