@@ -25,6 +25,7 @@ Partial Public Class frmMain
         Dim newDashboard As New frmDashboardViewer()
         If oReportingApp.AllowedToRunDashboard(DashboardID) = True Then
             Dim TheDash As New Dashboard(DashboardID)
+            Dim frm As frmDashboardParameters = Nothing
             Try
                 newDashboard.DashboardID = TheDash.ID
 
@@ -32,7 +33,7 @@ Partial Public Class frmMain
                 devDashboard.LoadFromXml(TheDash.LayoutMS)
 
                 ' Check for parameters
-                Dim frm As New frmDashboardParameters()
+                frm = New frmDashboardParameters()
                 Dim idx As Integer = 0
                 Dim isDialog As Boolean = False
                 For Each oParameter As DevExpress.DashboardCommon.DashboardParameter In devDashboard.Parameters
@@ -64,6 +65,7 @@ Partial Public Class frmMain
                             Common.PopupError("Unable to find custom parameter '" & oParameter.Name & "'. This custom parameter must be set up against your login.", "Unable to load custom parameter")
                             ' One missing hidden parameter aborts the whole load, and the viewer
                             ' is never shown.
+                            newDashboard.Dispose()
                             Exit Sub
                         End If
                     Else
@@ -120,6 +122,7 @@ Partial Public Class frmMain
 
                 If isDialog = True Then
                     If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                        newDashboard.Dispose()
                         Exit Sub
                     End If
 
@@ -160,6 +163,8 @@ Partial Public Class frmMain
                 newDashboard.DashboardViewer1.Dashboard = devDashboard
             Catch ex As Exception
                 Common.PopupError(ex.Message, "Error loading dashboard")
+            Finally
+                If frm IsNot Nothing Then frm.Dispose()
             End Try
             Try
                 ' A viewer that reports an error is closed and disposed instead of shown. Errors
@@ -185,6 +190,7 @@ Partial Public Class frmMain
             End Try
         Else
             Common.PopupError("You do not have access to view this dashboard.", "Unable to view dashboard")
+            newDashboard.Dispose()
         End If
     End Sub
 
