@@ -349,7 +349,9 @@ Partial Public Class frmMain
                                 oBusSysDatabase.LoadView(view.ViewName, view.ViewDataForBusinessSystem.SQL, False)
                             Next
                             For Each Proc As StoredProc In itm.StoredProcs
-                                oBusSysDatabase.LoadStoredProc(Proc.StoredProcName, Proc.StoredProcDataForBusinessSystem.SQL, False)
+                                If Not IsNothing(Proc.StoredProcDataForBusinessSystem) Then
+                                    oBusSysDatabase.LoadStoredProc(Proc.StoredProcName, Proc.StoredProcDataForBusinessSystem.SQL, False)
+                                End If
                             Next
                         End If
                     Next
