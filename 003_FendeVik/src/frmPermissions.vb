@@ -92,16 +92,17 @@ Public Class frmPermissions
       cmdDeletePermissions.Transaction = transaction
       cmdDeletePermissions.CommandType = CommandType.Text
       If Me._PermissionType = PermissionType.Roles Then
-        cmdDeletePermissions.CommandText = "DELETE FROM DashboardPermissions WHERE roleid=@roleid"
+        cmdDeletePermissions.CommandText = "DELETE FROM DashboardPermissions WHERE roleid=@roleid AND FKDashboardID IN (SELECT DashboardID FROM Dashboard WHERE ProductID=@ProductID)"
         cmdDeletePermissions.Parameters.AddWithValue("roleid", Me.RoleID)
       Else
         If Me.isReport Then
-          cmdDeletePermissions.CommandText = "DELETE FROM ReportPermissions WHERE UserID=@UserID"
+          cmdDeletePermissions.CommandText = "DELETE FROM ReportPermissions WHERE UserID=@UserID AND FKReportID IN (SELECT ReportID FROM Report WHERE ProductID=@ProductID)"
         Else
-          cmdDeletePermissions.CommandText = "DELETE FROM DashboardPermissions WHERE UserID=@UserID"
+          cmdDeletePermissions.CommandText = "DELETE FROM DashboardPermissions WHERE UserID=@UserID AND FKDashboardID IN (SELECT DashboardID FROM Dashboard WHERE ProductID=@ProductID)"
         End If
         cmdDeletePermissions.Parameters.AddWithValue("UserID", Me.UserID)
       End If
+      cmdDeletePermissions.Parameters.AddWithValue("ProductID", Me.ProductID)
       cmdDeletePermissions.ExecuteNonQuery()
       cmdDeletePermissions.Dispose()
 
