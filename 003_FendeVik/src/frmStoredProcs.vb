@@ -60,6 +60,7 @@ Public Class frmStoredProcs
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return
         End Try
 
 
@@ -67,7 +68,7 @@ Public Class frmStoredProcs
         If Not oStoredProc.ID > 0 Then
             oStoredProc.Product = oBusSysDatabase.BusinessSystemType
             oStoredProc.IsCommon = Me.chkCommonStoredProc.Checked
-            oStoredProc.IsCustom = True
+            oStoredProc.IsCustom = IsCustom
         End If
         oStoredProc.SaveToDB()
 
