@@ -66,6 +66,7 @@ Public Class frmViews
 
         Catch Ex As Exception
             MsgBox(Ex.Message)
+            Exit Sub
         End Try
 
         ' Product, common flag and custom flag are set here only for a view not yet in the
@@ -73,7 +74,7 @@ Public Class frmViews
         If oView.ID <= 0 Then
             oView.Product = oBusSysDatabase.BusinessSystemType
             oView.IsCommon = chkCommonView.Checked
-            oView.IsCustom = True
+            oView.IsCustom = IsCustom
 
         End If
         oView.SaveToDB()
