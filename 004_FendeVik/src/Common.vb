@@ -24,7 +24,7 @@ Public Module Common
     Public Function Popup(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, Optional ByVal icon As MessageBoxIcon = Nothing) As DialogResult
 
         'If we have not selected icon then set it as message box default (so we don't have error).
-        If IsNothing(icon) Then
+        If icon = MessageBoxIcon.None Then
             Return XtraMessageBox.Show(DefaultWordWrap(text), caption, buttons, MessageBoxIcon.Information)
         Else
             'Use default word wrap settings and show the message box.
@@ -120,6 +120,8 @@ Public Module Common
             Else
                 build.Append(NewLine)
             End If
+
+            start = len + NewLine.Length - 1
         Next
 
         Return build.ToString
