@@ -20,6 +20,8 @@ Public Module Email
             Dim smtp As New System.Net.Mail.SmtpClient
             Dim sent As Mail.MailMessage = New Mail.MailMessage
 
+            Try
+
             'Setup password
             smtp.UseDefaultCredentials = False
 
@@ -32,6 +34,7 @@ Public Module Email
 
 
             'Assign email addresses
+            sent.Dispose()
             sent = New System.Net.Mail.MailMessage
             sent.From = New System.Net.Mail.MailAddress(FromEmail, FromName)
             sent.To.Add(ToEmail)
@@ -72,6 +75,10 @@ Public Module Email
                     'Add the HTML to our mail message
                     sent.AlternateViews.Add(htmlView)
 
+                Else
+
+                    htmlView.Dispose()
+
                 End If
 
 
@@ -85,6 +92,11 @@ Public Module Email
 
             smtp.Send(sent)
             Return True
+
+            Finally
+                sent.Dispose()
+                smtp.Dispose()
+            End Try
 
         Catch ex As Exception
             Return False
