@@ -50,7 +50,7 @@ Public Class RemainingJobsTests
                                           f.LookUpEditAvailableVersions.EditValue = pv
                                           f.SimpleButtonAddSelectedVersion.PerformClick()
                                           Assert.IsTrue(f.MemoEdit1.Enabled And f.lueCustomers.Visible, "the new version's SQL can be typed")
-                                          f.MemoEdit1.Text = "SELECT 31"
+                                          f.MemoEdit1.Text = "SELECT 31 AS Año"
                                           f.btnOK.PerformClick()
                                       End Sub)
             Ui.Run(Sub() main.BarButtonItem6.PerformClick())
@@ -70,7 +70,7 @@ Public Class RemainingJobsTests
             main.BarButtonItemViewsRefresh.PerformClick()
             Assert.AreEqual({"vwVic2"}, Names(main.gridviewViews))
             Dim v = New View(CType(Pick(main.gridviewViews, "vwVic2"), View).ID)
-            Assert.AreEqual("SELECT 31", v.ViewData.Single().SQL)
+            Assert.AreEqual("SELECT 31 AS Año", v.ViewData.Single().SQL)
             Assert.IsTrue(v.IsCommon And v.IsCustom)
             Assert.AreEqual(customer, v.Customer)
         End Using

@@ -77,10 +77,18 @@ Public Class UserMaintenanceTests
                             f.cmdOK.PerformClick()
                         End Sub)
                     m.cmdEdit.PerformClick()
+                    Ui.WhenShown(Of frmLoginAdd)(
+                        Sub(f)
+                            f.txtUsername.Text = "lm-norole" : f.txtDisplayName.Text = "No role" : f.txtRoleDD.EditValue = Nothing
+                            f.txtPassword.Text = "pw-lm" : f.txtPasswordConfirmation.Text = "pw-lm"
+                            f.cmdOK.PerformClick()
+                        End Sub)
+                    m.cmdAdd.PerformClick()
                     m.cmdExit.PerformClick()
                 End Sub)
             Ui.Run(Sub() main.bbiManageLogins.PerformClick())
         End Using
+        Assert.AreEqual(0, db.SQLExecuteScalar("SELECT roleid FROM Users WHERE username='lm-norole'"), "a login whose role was cleared")
         Dim id = CInt(db.SQLExecuteScalar("SELECT id FROM Users WHERE username='lm-bea'"))
         Assert.AreEqual({"Bea B", roleId}, db.SQLExecuteDataTable("SELECT displayname, roleid FROM Users WHERE id=@id", db.Parameter("id", id)).Rows(0).ItemArray)
         Assert.AreEqual({"2", Nothing, "A"}, {Param(id, "Branch"), Param(id, "Region"), Param(id, "Area")})
@@ -155,6 +163,8 @@ Public Class UserMaintenanceTests
     Public Sub UserDashboardPermissionDecidesWhetherItRuns()
         AddUser("perm-admin") : Dim userId = AddUser("perm-user", False)
         Dim d = TestServer.NewDashboard("perm-dash")
+        Dim other = TestServer.NewDashboard("perm-other-product").ID
+        db.SQLExecuteNonQuery("UPDATE Dashboard SET ProductID=1 WHERE DashboardID=@d; INSERT INTO DashboardPermissions (FKDashboardID, UserID, Allowed) VALUES (@d, @u, 1)", db.Parameter("d", other), db.Parameter("u", userId))
         For Each allowed In {True, False}
             LogInAs("perm-admin")
             Using main = OpenMain()
@@ -170,6 +180,7 @@ Public Class UserMaintenanceTests
             LogInAs("perm-user")
             Assert.AreEqual(allowed, ReportingApp.Instance.AllowedToRunDashboard(d.ID))
         Next
+        Assert.IsTrue(ReportingApp.Instance.AllowedToRunDashboard(other), "another product's permission is kept")
     End Sub
 
     <Test>
