@@ -75,45 +75,45 @@ Public Module DatabaseUpgrade
 
     Try
       Using con As SqlClient.SqlConnection = New SqlConnection(conString)
-      con.Open()
+        con.Open()
 
-      'Create the new database
-      Dim cmd As SqlCommand = New SqlCommand
-      cmd.Connection = con
-      cmd.CommandType = CommandType.Text
-      ' The case-insensitive collation matters to later steps. They mix the casing of object and
-      ' column names, such as licence and Licence, [system] and System, or IsCustom and isCustom,
-      ' and rely on each pair resolving to the same object.
-      cmd.CommandText = "CREATE DATABASE [" & CleanSQL(DBName) & "] COLLATE Latin1_General_CI_AS"
-      ' CREATE DATABASE runs before BeginTransaction because SQL Server does not allow it inside a
-      ' user transaction. The rollback below therefore undoes the schema steps but leaves the new
-      ' database on the server.
-      cmd.ExecuteNonQuery()
+        'Create the new database
+        Dim cmd As SqlCommand = New SqlCommand
+        cmd.Connection = con
+        cmd.CommandType = CommandType.Text
+        ' The case-insensitive collation matters to later steps. They mix the casing of object and
+        ' column names, such as licence and Licence, [system] and System, or IsCustom and isCustom,
+        ' and rely on each pair resolving to the same object.
+        cmd.CommandText = "CREATE DATABASE [" & CleanSQL(DBName) & "] COLLATE Latin1_General_CI_AS"
+        ' CREATE DATABASE runs before BeginTransaction because SQL Server does not allow it inside a
+        ' user transaction. The rollback below therefore undoes the schema steps but leaves the new
+        ' database on the server.
+        cmd.ExecuteNonQuery()
 
-      'Create the tables for the new database
-      trnDBUpgrade = con.BeginTransaction
-      Try
-        ChangeDB(con, DBName)
-        CreateInitialDB(con)
+        'Create the tables for the new database
+        trnDBUpgrade = con.BeginTransaction
+        Try
+          ChangeDB(con, DBName)
+          CreateInitialDB(con)
 
-        ' Reached only when no exception escaped the steps. Errors swallowed by ExecuteSQL do not
-        ' prevent the commit.
-        trnDBUpgrade.Commit()
-      Catch ex As Exception
-        trnDBUpgrade.Rollback()
+          ' Reached only when no exception escaped the steps. Errors swallowed by ExecuteSQL do not
+          ' prevent the commit.
+          trnDBUpgrade.Commit()
+        Catch ex As Exception
+          trnDBUpgrade.Rollback()
 
-        'do an error here
-        Common.PopupError("Error setting up new database '" & DBName & "'." & Chr(13) & Chr(10) & _
-         "You may have to remove this database from the SQL server manually. " & Chr(13) & Chr(10) & _
-         ex.Message, "Error setting up new database")
-        Return False
-      Finally
-        ' Clearing the field after commit or rollback makes later ExecuteSQL and UpdateDBVer calls
-        ' run without a transaction instead of on a finished one.
-        trnDBUpgrade = Nothing
-      End Try
+          'do an error here
+          Common.PopupError("Error setting up new database '" & DBName & "'." & Chr(13) & Chr(10) & _
+           "You may have to remove this database from the SQL server manually. " & Chr(13) & Chr(10) & _
+           ex.Message, "Error setting up new database")
+          Return False
+        Finally
+          ' Clearing the field after commit or rollback makes later ExecuteSQL and UpdateDBVer calls
+          ' run without a transaction instead of on a finished one.
+          trnDBUpgrade = Nothing
+        End Try
 
-      Return True
+        Return True
       End Using
     Catch ex As Exception
       'do an error here

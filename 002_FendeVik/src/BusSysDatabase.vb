@@ -576,85 +576,85 @@ Public Class BusSysDatabase
             Dim oReader As FbDataReader
             Dim oConnection As New FbConnection(Me.ConnectionString)
             Try
-            oConnection.Open()
+                oConnection.Open()
 
-            sSQL = ""
+                sSQL = ""
 
-            ' Lists user tables (RDB$SYSTEM_FLAG=0) that have no privilege row yet for the
-            ' reporting user, where object type 0 is a relation. Views are also stored in
-            ' RDB$RELATIONS, so they are granted as well. Running it again only touches new
-            ' objects.
-            sSQL = sSQL & "SELECT RDB$RELATION_NAME AS TABLENAME FROM RDB$RELATIONS WHERE RDB$SYSTEM_FLAG=0" & vbCrLf
-            sSQL = sSQL & "AND RDB$RELATION_NAME NOT IN (" & vbCrLf
-            sSQL = sSQL & "  SELECT DISTINCT RDB$RELATION_NAME FROM RDB$USER_PRIVILEGES WHERE RDB$USER='" & FBUsername & "' AND RDB$OBJECT_TYPE=0     " & vbCrLf
-            sSQL = sSQL & ") ORDER BY RDB$RELATION_NAME" & vbCrLf
+                ' Lists user tables (RDB$SYSTEM_FLAG=0) that have no privilege row yet for the
+                ' reporting user, where object type 0 is a relation. Views are also stored in
+                ' RDB$RELATIONS, so they are granted as well. Running it again only touches new
+                ' objects.
+                sSQL = sSQL & "SELECT RDB$RELATION_NAME AS TABLENAME FROM RDB$RELATIONS WHERE RDB$SYSTEM_FLAG=0" & vbCrLf
+                sSQL = sSQL & "AND RDB$RELATION_NAME NOT IN (" & vbCrLf
+                sSQL = sSQL & "  SELECT DISTINCT RDB$RELATION_NAME FROM RDB$USER_PRIVILEGES WHERE RDB$USER='" & FBUsername & "' AND RDB$OBJECT_TYPE=0     " & vbCrLf
+                sSQL = sSQL & ") ORDER BY RDB$RELATION_NAME" & vbCrLf
 
-            oSelectCmd = New FbCommand
-            oSelectCmd.Connection = oConnection
-            oSelectCmd.CommandType = CommandType.Text
-            oSelectCmd.CommandText = sSQL
-            oReader = oSelectCmd.ExecuteReader()
-            While oReader.Read()
+                oSelectCmd = New FbCommand
+                oSelectCmd.Connection = oConnection
+                oSelectCmd.CommandType = CommandType.Text
+                oSelectCmd.CommandText = sSQL
+                oReader = oSelectCmd.ExecuteReader()
+                While oReader.Read()
 
-                ' Each grant is tried on its own. One object that fails is skipped silently, and
-                ' the remaining objects are still granted.
-                Try
-                    ' Update the permissions
-                    Dim command As FbCommand = New FbCommand
-                    command.Connection = oConnection
-                    command.CommandType = CommandType.Text
-                    command.CommandText = "GRANT ALL ON " & oReader(0).ToString() & " TO " & FBUsername & ";"
-                    command.ExecuteNonQuery()
-                    command.Dispose()
-                    command = Nothing
-                Catch ex As Exception
-                End Try
+                    ' Each grant is tried on its own. One object that fails is skipped silently, and
+                    ' the remaining objects are still granted.
+                    Try
+                        ' Update the permissions
+                        Dim command As FbCommand = New FbCommand
+                        command.Connection = oConnection
+                        command.CommandType = CommandType.Text
+                        command.CommandText = "GRANT ALL ON " & oReader(0).ToString() & " TO " & FBUsername & ";"
+                        command.ExecuteNonQuery()
+                        command.Dispose()
+                        command = Nothing
+                    Catch ex As Exception
+                    End Try
 
-            End While
-            oReader.Close()
+                End While
+                oReader.Close()
 
-            oSelectCmd.Dispose()
-            oSelectCmd = Nothing
+                oSelectCmd.Dispose()
+                oSelectCmd = Nothing
 
-            ' Now make sure the reporting user has access to all the procedures!
-            sSQL = ""
+                ' Now make sure the reporting user has access to all the procedures!
+                sSQL = ""
 
-            sSQL = sSQL & "SELECT RDB$PROCEDURE_NAME AS PROCEDURENAME FROM RDB$PROCEDURES WHERE RDB$SYSTEM_FLAG=0" & vbCrLf
-            sSQL = sSQL & "AND RDB$PROCEDURE_NAME NOT IN (" & vbCrLf
-            ' For procedures Firebird stores the procedure name in RDB$RELATION_NAME with object
-            ' type 5, which is why this column is compared against RDB$PROCEDURE_NAME.
-            sSQL = sSQL & "  SELECT DISTINCT RDB$RELATION_NAME FROM RDB$USER_PRIVILEGES WHERE RDB$USER='" & FBUsername & "' AND RDB$OBJECT_TYPE=5     " & vbCrLf
-            sSQL = sSQL & ") ORDER BY RDB$PROCEDURE_NAME" & vbCrLf
+                sSQL = sSQL & "SELECT RDB$PROCEDURE_NAME AS PROCEDURENAME FROM RDB$PROCEDURES WHERE RDB$SYSTEM_FLAG=0" & vbCrLf
+                sSQL = sSQL & "AND RDB$PROCEDURE_NAME NOT IN (" & vbCrLf
+                ' For procedures Firebird stores the procedure name in RDB$RELATION_NAME with object
+                ' type 5, which is why this column is compared against RDB$PROCEDURE_NAME.
+                sSQL = sSQL & "  SELECT DISTINCT RDB$RELATION_NAME FROM RDB$USER_PRIVILEGES WHERE RDB$USER='" & FBUsername & "' AND RDB$OBJECT_TYPE=5     " & vbCrLf
+                sSQL = sSQL & ") ORDER BY RDB$PROCEDURE_NAME" & vbCrLf
 
-            oSelectCmd = New FbCommand
-            oSelectCmd.Connection = oConnection
-            oSelectCmd.CommandType = CommandType.Text
-            oSelectCmd.CommandText = sSQL
-            oReader = oSelectCmd.ExecuteReader()
-            While oReader.Read()
+                oSelectCmd = New FbCommand
+                oSelectCmd.Connection = oConnection
+                oSelectCmd.CommandType = CommandType.Text
+                oSelectCmd.CommandText = sSQL
+                oReader = oSelectCmd.ExecuteReader()
+                While oReader.Read()
 
-                Try
-                    ' Update the permissions
-                    Dim command As FbCommand = New FbCommand
-                    command.Connection = oConnection
-                    command.CommandType = CommandType.Text
-                    command.CommandText = "GRANT EXECUTE ON PROCEDURE " & oReader(0).ToString() & " TO " & FBUsername & ";"
-                    command.ExecuteNonQuery()
-                    command.Dispose()
-                    command = Nothing
-                Catch ex As Exception
-                End Try
+                    Try
+                        ' Update the permissions
+                        Dim command As FbCommand = New FbCommand
+                        command.Connection = oConnection
+                        command.CommandType = CommandType.Text
+                        command.CommandText = "GRANT EXECUTE ON PROCEDURE " & oReader(0).ToString() & " TO " & FBUsername & ";"
+                        command.ExecuteNonQuery()
+                        command.Dispose()
+                        command = Nothing
+                    Catch ex As Exception
+                    End Try
 
-            End While
-            oReader.Close()
+                End While
+                oReader.Close()
 
-            oSelectCmd.Dispose()
-            oSelectCmd = Nothing
+                oSelectCmd.Dispose()
+                oSelectCmd = Nothing
 
             Finally
-            oConnection.Close()
-            oConnection.Dispose()
-            oConnection = Nothing
+                oConnection.Close()
+                oConnection.Dispose()
+                oConnection = Nothing
             End Try
         End If
 

@@ -225,14 +225,14 @@ Public Class ReportingApp
         oCMDUser.Parameters.AddWithValue("UserID", UserID)
         Dim oDR As SqlClient.SqlDataReader = oCMDUser.ExecuteReader
         Try
-        If oDR.HasRows Then
-            While oDR.Read
-                _IsAdminLogin = oDR.GetBoolean(3)
-                _username = oDR.GetString(1).ToUpper
-                _displayname = oDR.GetString(4)
-                _UserID = oDR.GetInt32(0)
-            End While
-        End If
+            If oDR.HasRows Then
+                While oDR.Read
+                    _IsAdminLogin = oDR.GetBoolean(3)
+                    _username = oDR.GetString(1).ToUpper
+                    _displayname = oDR.GetString(4)
+                    _UserID = oDR.GetInt32(0)
+                End While
+            End If
         Finally
             oDR.Close()
             oCMDUser.Dispose()

@@ -85,22 +85,22 @@ Public Class frmDBSettings
         Try
             Using SQLConn As New SqlClient.SqlConnection(odatabase.BuildConnectionString(cbeSQLServerAddress.Text, cbeSQLDatabaseName.Text, rgSQLAuth.EditValue, txtSQLUsername.Text, txtSQLPassword.Text))
 
-            SQLConn.Open()
+                SQLConn.Open()
 
-            Using SQLCmd As New SqlClient.SqlCommand("SELECT value FROM System WHERE name='DBTYPENAME'", SQLConn)
-            ' ExecuteScalar gives Nothing when no DBTYPENAME row exists, so ToString throws and
-            ' the catch reports the database as not valid.
-            Dim DBTYPENAME As String = SQLCmd.ExecuteScalar().ToString()
-            SQLCmd.Dispose()
-            SQLConn.Close()
-            SQLConn.Dispose()
-            ' Only these two DBTYPENAME values mark the tool's own reporting store; any other
-            ' value is rejected.
-            If DBTYPENAME = "SNAPSHOT" Or DBTYPENAME = "REPORTING" Then
-                Return True
+                Using SQLCmd As New SqlClient.SqlCommand("SELECT value FROM System WHERE name='DBTYPENAME'", SQLConn)
+                    ' ExecuteScalar gives Nothing when no DBTYPENAME row exists, so ToString throws and
+                    ' the catch reports the database as not valid.
+                    Dim DBTYPENAME As String = SQLCmd.ExecuteScalar().ToString()
+                    SQLCmd.Dispose()
+                    SQLConn.Close()
+                    SQLConn.Dispose()
+                    ' Only these two DBTYPENAME values mark the tool's own reporting store; any other
+                    ' value is rejected.
+                    If DBTYPENAME = "SNAPSHOT" Or DBTYPENAME = "REPORTING" Then
+                        Return True
 
-            End If
-            End Using
+                    End If
+                End Using
             End Using
 
             Return False

@@ -159,57 +159,57 @@ Public Class frmLogin
             request.Timeout = 10000
             'Get the response from this request via a web response
             Using response As System.Net.WebResponse = request.GetResponse()
-            'Output this response as a stream, as we need to read through each part of the xml
-            Dim dataStream As IO.Stream = response.GetResponseStream()
-            Dim downloadLink As String = ""
-            'Wait a few seconds, simulate a "big" file being downloaded
-            System.Threading.Thread.Sleep(2000)
-            'Create an xml document to load our stream into, so we can hunt through it with xpath
-            Dim xdoc As New XmlDocument()
-            xdoc.XmlResolver = Nothing
-            xdoc.Load(dataStream)
-            response.Close()
-            Dim xmlnode As XmlNodeList = xdoc.SelectNodes("//PlusSoftware/Snapshot/Version")
-            'Now go through each node of Version
-            For Each node As XmlNode In xmlnode
-                'We expect a version to have child nodes, so we check for this as well
-                If node.HasChildNodes Then
-                    'Check the children, and retrieve the download url
-                    For Each childnode As XmlNode In node.ChildNodes
-                        If IsNumeric(childnode.InnerText) Then
-                            numbers.Add(New Tuple(Of String, Integer)(childnode.Name, CInt(childnode.InnerText)))
-                        Else
-                            If childnode.Name = "File" Then
-                                downloadLink = childnode.InnerText
+                'Output this response as a stream, as we need to read through each part of the xml
+                Dim dataStream As IO.Stream = response.GetResponseStream()
+                Dim downloadLink As String = ""
+                'Wait a few seconds, simulate a "big" file being downloaded
+                System.Threading.Thread.Sleep(2000)
+                'Create an xml document to load our stream into, so we can hunt through it with xpath
+                Dim xdoc As New XmlDocument()
+                xdoc.XmlResolver = Nothing
+                xdoc.Load(dataStream)
+                response.Close()
+                Dim xmlnode As XmlNodeList = xdoc.SelectNodes("//PlusSoftware/Snapshot/Version")
+                'Now go through each node of Version
+                For Each node As XmlNode In xmlnode
+                    'We expect a version to have child nodes, so we check for this as well
+                    If node.HasChildNodes Then
+                        'Check the children, and retrieve the download url
+                        For Each childnode As XmlNode In node.ChildNodes
+                            If IsNumeric(childnode.InnerText) Then
+                                numbers.Add(New Tuple(Of String, Integer)(childnode.Name, CInt(childnode.InnerText)))
+                            Else
+                                If childnode.Name = "File" Then
+                                    downloadLink = childnode.InnerText
+                                End If
                             End If
-                        End If
-                    Next
-                End If
-            Next
-            'If we have values from our xml, then continue to check for an update and if available, download it
-            If numbers.Any() Then
-                'Get our most recent version listed on our xml.
-                Dim major As Integer = numbers.Where(Function(w) w.Item1 = "Major").Last().Item2
-                Dim minor As Integer = numbers.Where(Function(w) w.Item1 = "Minor").Last().Item2
-                Dim build As Integer = numbers.Where(Function(w) w.Item1 = "Build").Last().Item2
-                Dim revision As Integer = numbers.Where(Function(w) w.Item1 = "Revision").Last().Item2
-                'Now our long check to see if we have an update or not
-                If AppInfo.MajorVersion() < major Then
-                    Return New Tuple(Of Boolean, String)(True, downloadLink)
-                ElseIf AppInfo.MajorVersion() = major Then
-                    If AppInfo.MinorVersion < minor Then
+                        Next
+                    End If
+                Next
+                'If we have values from our xml, then continue to check for an update and if available, download it
+                If numbers.Any() Then
+                    'Get our most recent version listed on our xml.
+                    Dim major As Integer = numbers.Where(Function(w) w.Item1 = "Major").Last().Item2
+                    Dim minor As Integer = numbers.Where(Function(w) w.Item1 = "Minor").Last().Item2
+                    Dim build As Integer = numbers.Where(Function(w) w.Item1 = "Build").Last().Item2
+                    Dim revision As Integer = numbers.Where(Function(w) w.Item1 = "Revision").Last().Item2
+                    'Now our long check to see if we have an update or not
+                    If AppInfo.MajorVersion() < major Then
                         Return New Tuple(Of Boolean, String)(True, downloadLink)
-                    ElseIf AppInfo.MinorVersion = minor Then
-                        If AppInfo.BuildVersion < build Then
+                    ElseIf AppInfo.MajorVersion() = major Then
+                        If AppInfo.MinorVersion < minor Then
                             Return New Tuple(Of Boolean, String)(True, downloadLink)
-                        ElseIf AppInfo.BuildVersion = build Then
-                            If AppInfo.RevisionVersion < revision Then
+                        ElseIf AppInfo.MinorVersion = minor Then
+                            If AppInfo.BuildVersion < build Then
                                 Return New Tuple(Of Boolean, String)(True, downloadLink)
+                            ElseIf AppInfo.BuildVersion = build Then
+                                If AppInfo.RevisionVersion < revision Then
+                                    Return New Tuple(Of Boolean, String)(True, downloadLink)
+                                End If
                             End If
                         End If
                     End If
                 End If
-            End If
             End Using
         Catch ex As Exception
             Logger.errorlog(ex.Message.ToString, ex)

@@ -22,76 +22,76 @@ Public Module Email
 
             Try
 
-            'Setup password
-            smtp.UseDefaultCredentials = False
+                'Setup password
+                smtp.UseDefaultCredentials = False
 
-            If RequireAuth Then
-                smtp.Credentials = New System.Net.NetworkCredential(SMTPUsername, SMTPPassword)
-            End If
+                If RequireAuth Then
+                    smtp.Credentials = New System.Net.NetworkCredential(SMTPUsername, SMTPPassword)
+                End If
 
-            smtp.Port = CInt(SMTPPort)
-            smtp.Host = SMTPServer
+                smtp.Port = CInt(SMTPPort)
+                smtp.Host = SMTPServer
 
 
-            'Assign email addresses
-            sent.Dispose()
-            sent = New System.Net.Mail.MailMessage
-            sent.From = New System.Net.Mail.MailAddress(FromEmail, FromName)
-            sent.To.Add(ToEmail)
+                'Assign email addresses
+                sent.Dispose()
+                sent = New System.Net.Mail.MailMessage
+                sent.From = New System.Net.Mail.MailAddress(FromEmail, FromName)
+                sent.To.Add(ToEmail)
 
-            'Optionally add CC and BCC
-            If CCEmail <> "" Then sent.CC.Add(CCEmail)
-            If BCCEmail <> "" Then sent.Bcc.Add(BCCEmail)
+                'Optionally add CC and BCC
+                If CCEmail <> "" Then sent.CC.Add(CCEmail)
+                If BCCEmail <> "" Then sent.Bcc.Add(BCCEmail)
 
-            'Assign subject and body
-            sent.Subject = Subject
+                'Assign subject and body
+                sent.Subject = Subject
 
-            'If we specified an HTML Body then use to the body html
-            If HtmlText <> "" Then
+                'If we specified an HTML Body then use to the body html
+                If HtmlText <> "" Then
 
-                'This unique ID value will be replaced in our HTML to specify which image to use if we select
-                Dim uniqueimageid As String = "imageattachment-" & String.Format("{0:yyyyMMddhhmmss}", Date.Now)
+                    'This unique ID value will be replaced in our HTML to specify which image to use if we select
+                    Dim uniqueimageid As String = "imageattachment-" & String.Format("{0:yyyyMMddhhmmss}", Date.Now)
 
-                'Inject our unique ID into our html we are sending before sending it
-                HtmlText = Replace(HtmlText, "#imageuniqueid#", uniqueimageid)
+                    'Inject our unique ID into our html we are sending before sending it
+                    HtmlText = Replace(HtmlText, "#imageuniqueid#", uniqueimageid)
 
-                'Create our HTML body message
-                sent.IsBodyHtml = True
-                sent.Body = HtmlText
+                    'Create our HTML body message
+                    sent.IsBodyHtml = True
+                    sent.Body = HtmlText
 
-                'Create our alternate view html
-                Dim htmlView As AlternateView = AlternateView.CreateAlternateViewFromString(HtmlText, Nothing, Net.Mime.MediaTypeNames.Text.Html)
+                    'Create our alternate view html
+                    Dim htmlView As AlternateView = AlternateView.CreateAlternateViewFromString(HtmlText, Nothing, Net.Mime.MediaTypeNames.Text.Html)
 
-                'Add the correpsonding image to the HTML
-                If Not EmailImage Is Nothing Then
+                    'Add the correpsonding image to the HTML
+                    If Not EmailImage Is Nothing Then
 
-                    'Create our body image attachment
-                    Dim image As LinkedResource = New LinkedResource(New System.IO.MemoryStream(EmailImage))
-                    image.ContentId = uniqueimageid
+                        'Create our body image attachment
+                        Dim image As LinkedResource = New LinkedResource(New System.IO.MemoryStream(EmailImage))
+                        image.ContentId = uniqueimageid
 
-                    'Link the resource to our HTML view
-                    htmlView.LinkedResources.Add(image)
+                        'Link the resource to our HTML view
+                        htmlView.LinkedResources.Add(image)
 
-                    'Add the HTML to our mail message
-                    sent.AlternateViews.Add(htmlView)
+                        'Add the HTML to our mail message
+                        sent.AlternateViews.Add(htmlView)
+
+                    Else
+
+                        htmlView.Dispose()
+
+                    End If
+
 
                 Else
 
-                    htmlView.Dispose()
+                    'Otherwise send a normal text body message which uses the body text field
+                    sent.IsBodyHtml = False
+                    sent.Body = BodyText
 
                 End If
 
-
-            Else
-
-                'Otherwise send a normal text body message which uses the body text field
-                sent.IsBodyHtml = False
-                sent.Body = BodyText
-
-            End If
-
-            smtp.Send(sent)
-            Return True
+                smtp.Send(sent)
+                Return True
 
             Finally
                 sent.Dispose()
