@@ -512,7 +512,6 @@ Public Class Dashboard
             ' load the required views
             Dim oDashboardRequiredView As DashboardRequiredView
             For Each oDashboardRequiredView In oDashboardRequiredViews.GetRequiredViewsByDashboardID(_ID)
-                Dim xView As View = oViews.GetViewByID(oDashboardRequiredView.ViewID)
                 _Views.Add(oViews.GetViewByID(oDashboardRequiredView.ViewID))
             Next
 
@@ -520,7 +519,6 @@ Public Class Dashboard
             ' load the required stored procs
             Dim oDashboardRequiredStoredProc As DashboardRequiredStoredProc
             For Each oDashboardRequiredStoredProc In oDashboardRequiredStoredProcs.GetRequiredStoredProcsByDashboardID(_ID)
-                Dim xStoredProc As StoredProc = oStoredProcs.GetStoredProcByID(oDashboardRequiredStoredProc.StoredProcID)
                 _StoredProcs.Add(oStoredProcs.GetStoredProcByID(oDashboardRequiredStoredProc.StoredProcID))
             Next
 
