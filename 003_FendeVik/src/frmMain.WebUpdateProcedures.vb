@@ -19,7 +19,6 @@ Partial Public Class frmMain
 
         Dim dtLocalData As DataTable
         Dim dtRemoteData As DataTable
-        Dim dtFinalData As DataTable
         Dim sQuery As String
 
         ' Get local data
