@@ -23,9 +23,9 @@ Public Class frmPermissions
   ''' <summary>
   ''' When no type is given, the dialog edits user permissions.
   ''' </summary>
-  Public Sub New(Optional ByVal o__PermissionType As PermissionType = PermissionType.Users)
+  Public Sub New(Optional ByVal oPermissionType As PermissionType = PermissionType.Users)
     InitializeComponent()
-    Me._PermissionType = o__PermissionType
+    Me._PermissionType = oPermissionType
   End Sub
 
   Private Sub gcPermissions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles gcPermissions.Click
