@@ -628,8 +628,8 @@ Public Class ViewData
   End Property
   Public Sub GetVersionString()
     Try
-      _VersionString = oDatabase.SQLExecuteScalar("SELECT VersionString FROM ProductVersions WHERE ProductVersionID=@Ver", _
-                                                  oDatabase.Parameter("Ver", _ProductVersionID))
+      _VersionString = If(oDatabase.SQLExecuteScalar("SELECT VersionString FROM ProductVersions WHERE ProductVersionID=@Ver", _
+                                                  oDatabase.Parameter("Ver", _ProductVersionID)), "Unknown Version")
     Catch ex As Exception
       ' Any query failure falls back to the same placeholder the constructor uses.
       _VersionString = "Unknown Version"
