@@ -170,7 +170,7 @@ Public Class Customers
     Public Sub GetCustomers()
         Dim dt As DataTable
         Dim sql As String = "select C.* FROM Customers C"
-        _CustomerList = New List(Of Customer)
+        Dim NewCustomerList As New List(Of Customer)
         dt = oDatabase.SQLExecuteDataTable("SELECT C.* FROM Customers C")
 
         For Each r As DataRow In dt.Rows
@@ -180,8 +180,9 @@ Public Class Customers
             oCustomer.Name = r.Item("CustomerName").ToString
             oCustomer.SerialNumber = r.Item("SerialNumber").ToString
             oCustomer.ServerAndInstanceName = r.Item("ServerAndInstanceName").ToString
-            _CustomerList.Add(oCustomer)
+            NewCustomerList.Add(oCustomer)
         Next
+        _CustomerList = NewCustomerList
     End Sub
 
 

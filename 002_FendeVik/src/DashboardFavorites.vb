@@ -30,9 +30,9 @@ Public Class DashboardFavorites
     End Property
 
     Public Sub RefreshFavorites()
-        ' The cache is replaced before the query runs, so a failed load leaves it empty or partly
-        ' filled rather than Nothing, and it is not reloaded until refreshed.
-        _FavoriteList = New List(Of DashboardFavorite)
+        ' Rows are built into a new list and the cache is swapped only after every row is built,
+        ' so a failed load keeps the previous list.
+        Dim NewFavoriteList As New List(Of DashboardFavorite)
 
         Dim oDataTable As DataTable
         oDataTable = oDatabase.SQLExecuteDataTable("SELECT * FROM DashboardFavorites")
@@ -44,8 +44,9 @@ Public Class DashboardFavorites
             ADashboardFavorite.DashboardID = CInt(oRow("FKDashboardID"))
             ADashboardFavorite.UserID = CInt(oRow("FKUserID"))
 
-            _FavoriteList.Add(ADashboardFavorite)
+            NewFavoriteList.Add(ADashboardFavorite)
         Next
+        _FavoriteList = NewFavoriteList
     End Sub
 
     Public ReadOnly Property MyFavorites() As List(Of DashboardFavorite)

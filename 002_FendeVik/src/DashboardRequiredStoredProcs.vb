@@ -37,7 +37,7 @@ Public Class DashboardRequiredStoredProcs
     End Property
 
     Public Sub GetDashboardRequiredStoredProcs()
-        _DashboardRequiredStoredProcList = New List(Of DashboardRequiredStoredProc)
+        Dim NewDashboardRequiredStoredProcList As New List(Of DashboardRequiredStoredProc)
 
         Dim oDataTable As DataTable
         oDataTable = oDatabase.SQLExecuteDataTable("SELECT * FROM DashboardRequiredStoredProcs")
@@ -49,8 +49,9 @@ Public Class DashboardRequiredStoredProcs
             ADashboardRequiredStoredProc.StoredProcID = oRow("FKStoredProcID")
             ADashboardRequiredStoredProc.DashboardID = oRow("FKDashboardID")
 
-            _DashboardRequiredStoredProcList.Add(ADashboardRequiredStoredProc)
+            NewDashboardRequiredStoredProcList.Add(ADashboardRequiredStoredProc)
         Next
+        _DashboardRequiredStoredProcList = NewDashboardRequiredStoredProcList
     End Sub
 
     Public ReadOnly Property GetRequiredStoredProcsByDashboardID(ByVal DashboardID As Long) As List(Of DashboardRequiredStoredProc)

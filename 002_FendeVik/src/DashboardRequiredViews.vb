@@ -36,7 +36,7 @@ Public Class DashboardRequiredViews
     End Property
 
     Public Sub GetDashboardRequiredViews()
-        _DashboardRequiredViewList = New List(Of DashboardRequiredView)
+        Dim NewDashboardRequiredViewList As New List(Of DashboardRequiredView)
         Dim oDataTable As DataTable
         oDataTable = oDatabase.SQLExecuteDataTable("SELECT * FROM DashboardRequiredViews")
 
@@ -47,8 +47,9 @@ Public Class DashboardRequiredViews
             ADashboardRequiredView.ViewID = oRow("FKViewID")
             ADashboardRequiredView.DashboardID = oRow("FKDashboardID")
 
-            _DashboardRequiredViewList.Add(ADashboardRequiredView)
+            NewDashboardRequiredViewList.Add(ADashboardRequiredView)
         Next
+        _DashboardRequiredViewList = NewDashboardRequiredViewList
     End Sub
 
     Public ReadOnly Property GetRequiredViewsByDashboardID(ByVal DashboardID As Long) As List(Of DashboardRequiredView)

@@ -38,7 +38,7 @@ Public Class DefaultDashboards
     End Property
 
     Public Sub RefreshDefaults()
-        _DefaultList = New List(Of DefaultDashboard)
+        Dim NewDefaultList As New List(Of DefaultDashboard)
 
         Dim oDataTable As DataTable
         oDataTable = oDatabase.SQLExecuteDataTable("SELECT * FROM DefaultDashboard")
@@ -50,8 +50,9 @@ Public Class DefaultDashboards
             AFavorite.DashboardID = CInt(oRow("DashboardId_Fk"))
             AFavorite.UserID = CInt(oRow("UserId_Fk"))
 
-            _DefaultList.Add(AFavorite)
+            NewDefaultList.Add(AFavorite)
         Next
+        _DefaultList = NewDefaultList
     End Sub
 
     Public ReadOnly Property MyDefault As Integer
